@@ -223,8 +223,8 @@ Partial Public Class Form1
 #Region "LoadSavedFile"
     ''' <summary>
     ''' Queues one pool item per line. Each item marshals to the UI thread, and loadthreadopenfile
-    ''' takes its row index from the shared openlinenum. That index advances only after each Invoke
-    ''' returns.
+    ''' takes its row index from the shared openlinenum. That index advances on the UI thread after
+    ''' each line, so every line is read once.
     ''' </summary>
     Public Sub loadsavedlist(ByVal loadfilename As String, ByVal loadvaluefilename As String)
         alllines = System.IO.File.ReadAllLines(loadfilename)
@@ -238,7 +238,6 @@ Partial Public Class Form1
     Private Sub loadrunopenfile(ByVal State As Object)
         Try
             Me.Invoke(New MethodInvoker(AddressOf loadthreadopenfile))
-            openlinenum = openlinenum + 1
         Catch
         End Try
 
@@ -301,7 +300,7 @@ Partial Public Class Form1
             Me.ButtonItem14.Text = "Total"
             calculatetotal()
         End If
-
+        openlinenum = openlinenum + 1
     End Sub
 #End Region
 #End Region

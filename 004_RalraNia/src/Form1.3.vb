@@ -157,9 +157,6 @@ Partial Public Class Form1
     Private Sub runopenfile(ByVal State As Object)
         Try
             Invoke(New MethodInvoker(AddressOf threadopenfile))
-            ' Invoke waits for threadopenfile, so the index moves on only after the current line
-            ' has been added.
-            openlinenum = openlinenum + 1
 
         Catch
         End Try
@@ -201,6 +198,8 @@ Partial Public Class Form1
             ShowLoadAlert("Importing completed")
             performremoveduplicatesperprocess()
         End If
+        ' The index moves on here, on the UI thread, so each queued item reads the next line.
+        openlinenum = openlinenum + 1
     End Sub
 
     Public Sub extractfromtextfile(ByVal filename As String)

@@ -46,9 +46,9 @@ Partial Public Class Form1
                     ListView1.addinvalidmxemail(totallistcount)
                 ElseIf e.Result.ToString.Substring(0, 3) = "FAL" Then
                     totaltestunsuccessful = totaltestunsuccessful + 1
-                    ' The mailservernotfound setting decides which of the two list view methods
-                    ' records an unsuccessful test.
-                    If My.Settings.mailservernotfound = "Invalid" Then
+                    ' The mailservernotfound setting says whether an unsuccessful test is marked
+                    ' Valid (addtestunsuccessful) or Invalid (addtestunsuccessful1).
+                    If My.Settings.mailservernotfound = "Valid" Then
                         ListView1.addtestunsuccessful(totallistcount, acvresult(1))
                     Else
                         ListView1.addtestunsuccessful1(totallistcount, acvresult(1))
@@ -76,7 +76,7 @@ Partial Public Class Form1
                 ListView1.addinvalidmxemail(totallistcount)
             ElseIf e.Result.ToString.Substring(0, 3) = "FAL" Then
                 totaltestunsuccessful = totaltestunsuccessful + 1
-                If My.Settings.mailservernotfound = "Invalid" Then
+                If My.Settings.mailservernotfound = "Valid" Then
                     ListView1.addtestunsuccessful(totallistcount, acvresult(1))
                 Else
                     ListView1.addtestunsuccessful1(totallistcount, acvresult(1))

@@ -171,13 +171,13 @@ Partial Public Class Form1
                 ' worker gets an empty string.
                 If ListView1.Items.Count > My.Settings.backthread - 1 Then
                     For k2 = 0 To My.Settings.backthread - 1
-                        ' Addresses are joined with the "<<Pattern>>" token, so the worker must
+                        ' Addresses are joined with the "," token, so the worker must
                         ' split on that exact text. Every queued row's address is added, including
                         ' rows skipped below as already checked.
                         If str2 = String.Empty Then
                             str2 = ListView1.Items(k2).Text
                         Else
-                            str2 = str2 & "<<Pattern>>" & ListView1.Items(k2).Text
+                            str2 = str2 & "," & ListView1.Items(k2).Text
                         End If
 
                         ' When reverification is on, a row that has a sixth column is marked only
@@ -217,7 +217,7 @@ Partial Public Class Form1
                         If str2 = String.Empty Then
                             str2 = ListView1.Items(k3).Text
                         Else
-                            str2 = str2 & "<<Pattern>>" & ListView1.Items(k3).Text
+                            str2 = str2 & "," & ListView1.Items(k3).Text
                         End If
 
 
@@ -360,7 +360,7 @@ Partial Public Class Form1
                             If str3 = String.Empty Then
                                 str3 = ListView1.Items(k2).Text
                             Else
-                                str3 = str3 & "<<Pattern>>" & ListView1.Items(k2).Text
+                                str3 = str3 & "," & ListView1.Items(k2).Text
                             End If
 
                             If ListView1.Items(k2).SubItems.Count > 5 And donotcheck Then
@@ -394,7 +394,7 @@ Partial Public Class Form1
                             If str3 = String.Empty Then
                                 str3 = ListView1.Items(k3).Text
                             Else
-                                str3 = str3 & "<<Pattern>>" & ListView1.Items(k3).Text
+                                str3 = str3 & "," & ListView1.Items(k3).Text
                             End If
 
 

@@ -254,7 +254,7 @@ Partial Public Class Form1
             ' single argument.
             strtempemail = strtempemail & "," & tempdatarow.Item(CULTURE_COLUMNA).ToString()
         Next
-        strtempemail = strtempemail.Substring(2)
+        strtempemail = strtempemail.Substring(1)
         BackgroundWorker4.RunWorkerAsync(strtempemail)
         ' The worker received the string, not the table, so clearing the table here does not
         ' affect it.

@@ -443,7 +443,7 @@ Partial Public Class Form1
         Dim name As String
 
         Dim linedes As String
-        Dim delim() As Char = ("" + Chr(13) & Chr(10) + "").ToCharArray
+        Dim delim() As Char = ("," + Chr(13) & Chr(10) + "").ToCharArray
 
         Dim bgWorker4 As BackgroundWorker = _
                                  CType(sender, BackgroundWorker)
@@ -452,8 +452,8 @@ Partial Public Class Form1
             e.Cancel = True
         End If
 
-        ' CR and LF are split separately, so each CRLF leaves an empty entry, and every entry,
-        ' empty or not, becomes a list row.
+        ' Commas, CR and LF are split separately, so each CRLF leaves an empty entry, and every
+        ' entry, empty or not, becomes a list row.
         Dim allwords() As String = input.Split(delim)
         input = ""
         Dim totalword As Integer = allwords.Length
@@ -470,12 +470,12 @@ Partial Public Class Form1
                 name = line.Substring(InStr(line, "#"))
                 email = line.Substring(0, InStr(line, "#") - 1)
             Else
-                ' A line without "#" still becomes a row, with an empty email part.
-                name = "No Name"
-                email = String.Empty
+                ' A line without "#" is the address, and the part before "@" is its name.
+                name = line.Split("@"c)(0)
+                email = line
             End If
 
-            linedes = line + ", #" + email + ", #" + name
+            linedes = email + "," + name + "," + email.Substring(InStr(email, "@"))
             line = linedes
 
             ' The ListView is only touched on the UI thread; Invoke blocks this worker until the
@@ -485,7 +485,7 @@ Partial Public Class Form1
             bgWorker4.ReportProgress(100 / totalword * currentword)
         Next
         allwords = Nothing
-        e.Result = "Procedure is completed."
+        e.Result = "1"
     End Sub
     Public Sub addtolistfrombackground(ByVal message As String)
 
@@ -498,8 +498,8 @@ Partial Public Class Form1
         Dim delim() As Char = {","c}
         drowArr = linedes.Split(delim)
 
-        ' Element 0 is the whole input line, element 1 is " #" plus the email part and element 2
-        ' is " #" plus the name part; a comma inside the input line shifts these fields.
+        ' Element 0 is the address, element 1 the name and element 2 the domain; a comma inside
+        ' the name shifts these fields.
         email = drowArr.GetValue(0)
         name = drowArr.GetValue(1)
         keyword = drowArr.GetValue(2)

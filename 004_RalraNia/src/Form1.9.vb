@@ -53,13 +53,13 @@ Partial Public Class Form1
         fal.filename = file
         dt = fal.importfromexcelfile
         Dim str As String = String.Empty
-        Dim nextline As String = String.Empty
+        Dim nextline As String = ","
         Dim dr As DataRow
         For Each dr In dt.Rows()
-            str = str & nextline & dr("Email Address").ToString
+            str = str & nextline & dr(CULTURE_COLUMNA).ToString
 
         Next
-        str = str.Substring(2)
+        str = str.Substring(1)
         dt.Clear()
         dt = Nothing
         e.Result = str
@@ -195,10 +195,10 @@ ErorrHandler:
         Dim emailname() As String = vals(0).Split(Chr(64))
         idx = ListView1.Items.Count() - 1
         ListView1.Items(idx).SubItems.Add(emailname(1))
-        If vals(1) = "" Then
+        If Trim(vals(1)) = "" Then
             ListView1.Items(idx).SubItems.Add(emailname(0))
         Else
-            ListView1.Items.Add(vals(0))
+            ListView1.Items(idx).SubItems.Add(Trim(vals(1)))
         End If
 
     End Sub
