@@ -1,5 +1,6 @@
 #!/usr/bin/env bash
-# Installs what a new machine lacks, builds every project and runs the tests on Mono under Xvfb.
+# Installs what a new machine lacks, builds every project, starts the stand-in servers (stubs/start.sh)
+# and runs the tests on Mono under Xvfb, with a fresh settings folder and nothing reached but 127.0.0.1.
 set -eo pipefail
 cd "$(dirname "$0")/.."
 need=""
@@ -10,6 +11,10 @@ if [ -n "$need" ]; then
     apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
 fi
 dotnet build RalraNia.sln -nologo -v quiet
-runner="$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: //')xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-export HOME="$(mktemp -d)" MONO_IOMAP=all
-xvfb-run -a mono "$runner" tests/RalraNia.Tests/bin/Debug/net48/RalraNia.Tests.dll -noappdomain
+bash stubs/start.sh services
+out=tests/RalraNia.Tests/bin/Debug/net48
+# The runner runs from the tests' folder, so the program's own folder (Saved\, rules.txt) is that one.
+cp "$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: //')"xunit.runner.console/2.9.3/tools/net48/* "$out/"
+cp 004_RalraNia/src/bin/Debug/net48/libwininet.so "$out/"
+export HOME="$(mktemp -d)" MONO_IOMAP=all http_proxy=http://127.0.0.1:${VERIFIER_PORT:-8642} RESOLV_CONF="$PWD/stubs/resolv.conf"
+cd "$out" && xvfb-run -a mono xunit.console.exe RalraNia.Tests.dll -noappdomain

@@ -2,7 +2,6 @@ Imports DevComponents.DotNetBar
 Imports DevComponents.DotNetBar.Keyboard
 Imports System.IO
 Imports System.Net
-Imports System.Deployment
 Imports System.Management
 Imports Outlook = Microsoft.Office.Interop.Outlook
 Imports System.Data.SqlClient

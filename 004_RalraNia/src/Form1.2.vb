@@ -8,7 +8,6 @@ Imports System.Data.SqlClient
 
 Imports Outlook = Microsoft.Office.Interop.Outlook ' Needed for Outlook
 Imports System.Runtime.InteropServices ' Needed for Outlook
-Imports Interop
 Imports DevComponents.DotNetBar.Controls
 
 

@@ -95,7 +95,7 @@ Partial Public Class Form1
     Public Sub addnew()
         ' Sorting is set to None before the dialog adds a row, the same step openfile takes before
         ' importing.
-        ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.None
+        ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
         ListView1.Sort()
         addone.ShowDialog()
         calculatetotal()
@@ -117,7 +117,7 @@ Partial Public Class Form1
                 newdeleteall()
             End If
 
-            ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.None
+            ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
             ListView1.Sort()
 
             Dim p As String

@@ -407,7 +407,7 @@ next1:
         Dim result As DialogResult = OpenFileDialog1.ShowDialog
         If OpenFileDialog1.FileName <> "" Then
             ' Column sorting is switched off before the extracted addresses are added.
-            ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.NotColumn
+            ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
             ListView1.Sort()
             extractfromtextfile(OpenFileDialog1.FileName)
         End If
@@ -423,18 +423,18 @@ next1:
     'extensions for exporting to different file types like text,csv,excel,word,html file.
 #Region "save to different file format"
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         savetext()
 
     End Sub
 
-    Private Sub SaveAsTextFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveAsTextFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsTextFileToolStripMenuItem.Click
 
         savetext()
 
     End Sub
 
-    Private Sub SaveAsCSVFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveAsCSVFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsCSVFileToolStripMenuItem.Click
 
 
         savecsv()

@@ -483,11 +483,11 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ButtonItem33_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonItem33_Click(sender As Object, e As EventArgs) Handles ButtonItem33.Click
         gethelp()
     End Sub
 
-    Private Sub ButtonItem36_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonItem36_Click(sender As Object, e As EventArgs) Handles ButtonItem36.Click
         showregister()
     End Sub
 
@@ -498,15 +498,15 @@ Partial Public Class Form1
         My.Forms.Register.ShowDialog(Me)
     End Sub
 
-    Private Sub ButtonItem34_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonItem34_Click(sender As Object, e As EventArgs) Handles ButtonItem34.Click
         Process.Start("http://www.shop.example/support.htm")
     End Sub
 
-    Private Sub ButtonItem35_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonItem35_Click(sender As Object, e As EventArgs) Handles ButtonItem35.Click
         Process.Start("http://www.shop.example/index.htm")
     End Sub
 
-    Private Sub ButtonItem37_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonItem37_Click(sender As Object, e As EventArgs) Handles ButtonItem37.Click
         My.Forms.AboutBox1.ShowDialog(Me)
     End Sub
 

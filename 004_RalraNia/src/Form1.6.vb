@@ -497,17 +497,17 @@ Partial Public Class Form1
     Private Sub ButtonItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem17.Click
         importtext()
     End Sub
-    Private Sub ButtonItem38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem38.Click
         importtext()
     End Sub
-    Private Sub ButtonItem39_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem39_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem39.Click
         importcsv()
     End Sub
-    Private Sub ButtonItem40_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem40_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem40.Click
         importexcel()
     End Sub
 
-    Private Sub ButtonItem41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem41.Click
         ' cancelflag is cleared before the worker starts, so a cancel from an earlier run does not
         ' stop this one. RunWorkerAsync throws if BackgroundWorker6 is still busy.
         disableall()
@@ -518,19 +518,19 @@ Partial Public Class Form1
     Private Sub ButtonItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem18.Click
         savetext()
     End Sub
-    Private Sub ButtonItem42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem42.Click
         savetext()
     End Sub
-    Private Sub ButtonItem43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem43.Click
         savecsv()
     End Sub
-    Private Sub ButtonItem44_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem44_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem44.Click
         saveexcel()
     End Sub
-    Private Sub ButtonItem45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem45.Click
         savertf()
     End Sub
-    Private Sub ButtonItem46_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem46_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem46.Click
         savehtml()
     End Sub
 End Class

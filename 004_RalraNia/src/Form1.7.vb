@@ -192,7 +192,7 @@ Partial Public Class Form1
 
         If OpenFileDialog1.FileName <> "" Then
             ' Sorting is switched off and applied before rows are added from the file.
-            ListView1.SortStyle = SortableListView.SortStyles.None
+            ListView1.SortStyle = SortableListView.SortStyles.SortDefault
             ListView1.Sort()
             openfromtextfile(OpenFileDialog1.FileName)
         End If
@@ -209,7 +209,7 @@ Partial Public Class Form1
         test = OpenFileDialog1.ShowDialog()
 
         If OpenFileDialog1.FileName <> "" Then
-            ListView1.SortStyle = SortableListView.SortStyles.None
+            ListView1.SortStyle = SortableListView.SortStyles.SortDefault
             ListView1.Sort()
             importcsvfile(OpenFileDialog1.FileName)
         End If
@@ -226,7 +226,7 @@ Partial Public Class Form1
         test = OpenFileDialog1.ShowDialog()
 
         If OpenFileDialog1.FileName <> "" Then
-            ListView1.SortStyle = SortableListView.SortStyles.None
+            ListView1.SortStyle = SortableListView.SortStyles.SortDefault
             ListView1.Sort()
             ' RunWorkerAsync returns at once, so addtomrf and calculatetotal below run before the
             ' Excel rows are loaded.

@@ -262,7 +262,7 @@ ErorrHandler:
     ''' cancelflag is what the RunWorkerCompleted handlers and the Outlook loop check. CancelAsync
     ''' only sets CancellationPending on each worker.
     ''' </summary>
-    Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem1.Click
 
         If BackgroundWorker1.IsBusy = True Then
             cancelflag = True
@@ -435,7 +435,7 @@ ErorrHandler:
 
     End Sub
 
-    Private Sub ButtonItem47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonItem47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem47.Click
 
         'copy from clipboard and paste
 
@@ -452,16 +452,16 @@ ErorrHandler:
         MsgBox("Paste from clipboard completed, if no information has been imported the data loaded does not have any email", MsgBoxStyle.OkOnly)
     End Sub
 
-    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
         addnew()
     End Sub
 
-    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
         ListView1.deleteselected()
         calculatetotal()
     End Sub
 
-    Private Sub PasteClipboardDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PasteClipboardDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteClipboardDataToolStripMenuItem.Click
         'copy from clipboard and paste
 
         Dim strpaste As String = facade.balextractfromstring(GetClipboardText)
@@ -494,7 +494,7 @@ ErorrHandler:
         ' The list is emptied and set to ascending sort before importing, so the recent file
         ' replaces the current contents.
         newdeleteall()
-        ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.Ascending
+        ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortAllColumns
         ListView1.Sort()
 
         ' The last four characters include the dot, so "list.txt" gives ".txt". A name shorter
@@ -520,7 +520,7 @@ ErorrHandler:
             Dim filename As String = ButtonItem9.Text
             If CBool(filename = String.Empty) = False Then
                 newdeleteall()
-                ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.Ascending
+                ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortAllColumns
                 ListView1.Sort()
                 Dim ext As String = filename.Substring(filename.Length - 4)
                 Select Case ext
@@ -550,7 +550,7 @@ ErorrHandler:
             Dim filename As String = ButtonItem10.Text
             If CBool(filename = String.Empty) = False Then
                 newdeleteall()
-                ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.Ascending
+                ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortAllColumns
                 ListView1.Sort()
                 Dim ext As String = filename.Substring(filename.Length - 4)
                 Select Case ext

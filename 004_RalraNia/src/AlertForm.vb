@@ -1,0 +1,3 @@
+Public Class AlertForm
+
+End Class
