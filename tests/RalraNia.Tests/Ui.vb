@@ -86,19 +86,20 @@ Public Module Ui
         Return message
     End Function
 
-    ''' <summary>Answers InputBox: types the text and presses OK.</summary>
+    ''' <summary>Answers InputBox (under Mono a plain Form): types the text and presses OK.</summary>
     Public Sub Type(ByVal text As String, Optional ByVal seconds As Integer = 30)
-        Dim box As Form = Window(Function(f) f.Controls.OfType(Of TextBox)().Any() AndAlso f.GetType().Assembly.GetName().Name = "Microsoft.VisualBasic", seconds)
+        Dim box As Form = Window(Function(f) f.GetType() Is GetType(Form) AndAlso f.Controls.OfType(Of TextBox)().Any(), seconds)
         Run(Sub()
                 box.Controls.OfType(Of TextBox)().First().Text = text
                 box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
             End Sub)
     End Sub
 
-    ''' <summary>Answers a file dialog: types the full path as the file name and presses Open or Save.</summary>
+    ''' <summary>Answers a file dialog: types the full path as the file name and presses Open or Save,
+    ''' without waiting (Save on an existing file first asks, in a message box, to replace it).</summary>
     Public Sub ChooseFile(ByVal path As String, Optional ByVal seconds As Integer = 30)
         Dim box As Form = Window(Function(f) f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm", seconds)
-        Run(Sub()
+        Post(Sub()
                 box.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
                 box.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
             End Sub)
