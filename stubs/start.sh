@@ -11,8 +11,8 @@ listening() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
 
 if ! listening 53; then
     mx=()
-    while read -r domain server; do
-        if [ -n "$server" ]; then mx+=("--mx-host=$domain,$server,10")
+    while read -r domain server preference; do
+        if [ -n "$server" ]; then mx+=("--mx-host=$domain,$server,${preference:-10}")
         elif [ -n "$domain" ]; then mx+=("--mx-host=$domain,.,0"); fi
     done < "$stubs/Server/mailservers.txt"
     dnsmasq -C /dev/null --no-resolv --no-hosts --listen-address=127.0.0.1 --bind-interfaces --port=53 \

@@ -1,8 +1,8 @@
 ' Stand-in for the web servers that RalraNia calls by name: the verification service, the pages that
 ' give its address, and the known-domain database. Reached as the program's HTTP proxy, it routes on
 ' the host and path that were asked for and answers from the data files in the current folder:
-' mailboxes.txt (one existing address a line), mailservers.txt ("domain mailserver" a line; a domain
-' alone has no mail server), knowndomains.txt (the database's domains, one a line) and
+' mailboxes.txt (one existing address a line), mailservers.txt ("domain mailserver [preference]" a
+' line, the first line of a domain naming its mail server; a domain alone has no mail server), knowndomains.txt (the database's domains, one a line) and
 ' databaseversion.txt (the database's version). Usage: VerifierServer.exe [port], default 8642.
 Imports System.IO
 Imports System.Net

@@ -193,4 +193,11 @@ Public Class DialogTests
         Ui.Click(f.ToolStripSplitButton3)
         Assert.Equal("No help file is available", Ui.Answer())
     End Sub
+
+    ' The Windows control panel is not here, so the program says it could not open it.
+    <Fact>
+    Public Sub ConnectionSettingsWithoutTheControlPanelSaySo()
+        Ui.Click(f.ButtonItem31)
+        Assert.Equal("Unable to open the connection settings", Ui.Answer())
+    End Sub
 End Class

@@ -204,6 +204,8 @@ Public Class VerifyTests
         Dim old As Integer = s.retrynumber
         Try
             Assert.Equal("mx1.mail-ok.test", Ui.Read(Function() f.getmxrecord("mail-ok.test", "127.0.0.1")))
+            ' Of two records the one with the larger preference is kept.
+            Assert.Equal("mx2.two-mx.test", Ui.Read(Function() f.getmxrecord("two-mx.test", "127.0.0.1")))
             Assert.Equal("No Mail Server No Timeout", Ui.Read(Function() f.getmxrecord("no-mx.test", "127.0.0.1")))
             Assert.Equal("No Mail Server", Ui.Read(Function() f.getmxrecord("nowhere.test", "127.0.0.1")))
             s.retrynumber = 0
