@@ -62,19 +62,6 @@ Namespace DevComponents.DotNetBar
         Vertical
     End Enum
 
-    Public Enum eButtonStyle
-        [Default]
-        ImageAndText
-        TextOnlyAlways
-    End Enum
-
-    Public Enum eImagePosition
-        Left
-        Right
-        Top
-        Bottom
-    End Enum
-
 End Namespace
 
 Namespace DevComponents.DotNetBar.Rendering

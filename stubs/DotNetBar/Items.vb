@@ -76,7 +76,6 @@ Namespace DevComponents.DotNetBar
         End Sub
 
         Public Property Name As String
-        Public Property Tooltip As String
 
         Public Property Text As String
             Get
@@ -156,12 +155,8 @@ Namespace DevComponents.DotNetBar
 
         Friend checkedValue As Boolean
 
-        Public Property ButtonStyle As eButtonStyle
-        Public Property ImagePosition As eImagePosition
-        Public Property SubItemsExpandWidth As Integer
         Public Property BeginGroup As Boolean
         Public Property AutoExpandOnClick As Boolean
-        Public Property Image As Image
 
         Public Property Checked As Boolean
             Get
