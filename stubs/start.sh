@@ -1,5 +1,5 @@
 #!/bin/bash
-# Starts the stand-ins for the servers RalraNia calls, each only if nothing listens on its port yet:
+# Starts the stand-ins for the servers RalraNia calls, each only if nothing else listens on its port:
 # dnsmasq on 127.0.0.1:53 with the MX records of Server/mailservers.txt (a domain without a mail
 # server gets the "no mail" record "MX 0 ."), and the verifier server (Server/, built by dotnet build)
 # on port VERIFIER_PORT (default 8642), its log in /tmp/ralrania-verifier.log.
@@ -8,6 +8,12 @@
 stubs=$(cd "$(dirname "$0")" && pwd)
 port=${VERIFIER_PORT:-8642}
 listening() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
+
+# What an earlier start left running (its data perhaps in a clone deleted since) is stopped first.
+for pidfile in /tmp/ralrania-dnsmasq.pid /tmp/ralrania-verifier.pid; do
+    pid=$(cat "$pidfile" 2>/dev/null) && kill "$pid" 2>/dev/null || continue
+    for _ in $(seq 50); do kill -0 "$pid" 2>/dev/null || break; sleep 0.1; done
+done
 
 if ! listening 53; then
     mx=()
