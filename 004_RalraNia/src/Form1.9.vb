@@ -491,10 +491,10 @@ ErorrHandler:
 
     End Sub
     Sub openmrffile(ByVal filenamegiven As String)
-        ' The list is emptied and set to ascending sort before importing, so the recent file
+        ' The list is emptied and its sorter removed before importing, so the recent file
         ' replaces the current contents.
         newdeleteall()
-        ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortAllColumns
+        ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
         ListView1.Sort()
 
         ' The last four characters include the dot, so "list.txt" gives ".txt". A name shorter
@@ -520,7 +520,7 @@ ErorrHandler:
             Dim filename As String = ButtonItem9.Text
             If CBool(filename = String.Empty) = False Then
                 newdeleteall()
-                ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortAllColumns
+                ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
                 ListView1.Sort()
                 Dim ext As String = filename.Substring(filename.Length - 4)
                 Select Case ext
@@ -550,7 +550,7 @@ ErorrHandler:
             Dim filename As String = ButtonItem10.Text
             If CBool(filename = String.Empty) = False Then
                 newdeleteall()
-                ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortAllColumns
+                ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
                 ListView1.Sort()
                 Dim ext As String = filename.Substring(filename.Length - 4)
                 Select Case ext

@@ -164,19 +164,25 @@ Public Class ImportTests
         Assert.Equal({"anna@drop.test|drop.test|anna"}, Rows())
     End Sub
 
+    ' Issue 13: with a sorter left set, each row was sorted into place while its domain and name went
+    ' to the last row. ButtonItem8 goes through openmrffile, ButtonItem9 has its own copy.
     <Fact>
     Public Sub RecentFileButtonsReopenTheirFile()
         Dim missing As String = Path.Combine(Path.GetTempPath(), "ImportTests_gone.txt")
+        Dim recentfile As String = MakeFile("recent.txt", "bert@recent.test", "anna@recent.test", "carla@recent.test")
         Ui.Run(Sub()
                    f.addtomrf(missing)
-                   f.addtomrf(MakeFile("recent.txt", "bert@recent.test", "anna@recent.test"))
+                   f.addtomrf(recentfile)
+                   f.addtomrf(recentfile)
                    f.ListView1.addall("old@list.test")
                End Sub)
-        Ui.Click(f.ButtonItem8)
-        Assert.Equal(TextDone, Ui.Answer())
-        Total(2)
-        Assert.Equal({"bert@recent.test|recent.test|bert", "anna@recent.test|recent.test|anna"}, Rows())
-        Ui.Click(f.ButtonItem9)
+        For Each button As BaseItem In {f.ButtonItem8, f.ButtonItem9}
+            Ui.Click(button)
+            Assert.Equal(TextDone, Ui.Answer())
+            Total(3)
+            Assert.Equal({"bert@recent.test|recent.test|bert", "anna@recent.test|recent.test|anna", "carla@recent.test|recent.test|carla"}, Rows())
+        Next
+        Ui.Click(f.ButtonItem10)
         Assert.Equal("Unable to open, file does not longer exist in drive", Ui.Answer())
     End Sub
 End Class
