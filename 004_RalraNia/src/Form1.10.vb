@@ -285,6 +285,9 @@ Partial Public Class Form1
             'do nothing
         Else
             Dim Words As String() = valuelines.Split(New Char() {","c})
+            ' A deep verification's mail server holds a comma itself ("response,host"): the values
+            ' between the status and the check type are that one column again.
+            If Words.Length > 3 Then Words = {Words(0), String.Join(",", Words, 1, Words.Length - 2), Words(Words.Length - 1)}
             Dim temped As String
             For Each Word As String In Words
                 temped = Word

@@ -159,6 +159,7 @@ next1:
                         ' The counter is checked before each new check, so a trial run stops once
                         ' more than 100 results have been recorded in total.
                         If My.Settings.totalverification > 100 Then
+                            savevalues()
                             MsgBox("Maximum allowed test limit is reached.Cannot allow to test beyond 100.")
                             If Me.BackgroundWorker7.IsBusy Then
                                 Me.BackgroundWorker7.CancelAsync()
@@ -190,6 +191,7 @@ next1:
                 Else
                     ' cancelflag is only read between checks, so the address already in progress
                     ' finishes first.
+                    savevalues()
                     MsgBox("The verification process is canceled now")
                     enableall()
                     ListView1.Refresh()
@@ -200,6 +202,7 @@ next1:
                 End If
             Else
                 enableall()
+                savevalues()
                 MsgBox("The verification process is completed now")
 
                 ListView1.Refresh()

@@ -438,6 +438,23 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
+    ''' Called where a run that began with checksave ends: each row's result columns (status, mail
+    ''' server, check type) go to the value file as one comma-separated line, in row order, as
+    ''' loadthreadopenfile splits them. A row with no result gets an empty line.
+    ''' </summary>
+    Sub savevalues()
+        Dim values As String
+        For i As Integer = 0 To ListView1.Items.Count - 1
+            values = String.Empty
+            For j As Integer = 3 To ListView1.Items(i).SubItems.Count - 1
+                If j > 3 Then values = values & ","
+                values = values & ListView1.Items(i).SubItems(j).Text
+            Next
+            ListView1.insertvalue(valuefilename, values)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' A name such as "list" becomes the application folder followed by "Saved\list.hsh". A
     ''' backslash is added only when the folder path does not already end with one.
     ''' </summary>

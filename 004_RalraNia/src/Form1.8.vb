@@ -180,6 +180,7 @@ Partial Public Class Form1
                 BackgroundWorker1.RunWorkerAsync(tsproxy)
             Else
 
+                savevalues()
                 MsgBox("Email Address Verification has been terminated.")
                 enableall()
                 ButtonItem14.Text = "Send Verifivation"
@@ -187,6 +188,7 @@ Partial Public Class Form1
                 Exit Sub
             End If
         Else
+            savevalues()
             MsgBox("Procedure is completed.")
             ButtonItem14.Text = "Send Verifivation"
             enableall()
@@ -410,6 +412,7 @@ Partial Public Class Form1
                     BackgroundWorker3.RunWorkerAsync(ListView1.Items(totallistcount).Text)
                 Else
 
+                    savevalues()
                     MsgBox("Email Address Verification has been terminated.")
                     enableall()
                     ButtonItem14.Text = "Send Verifivation"
@@ -422,6 +425,7 @@ Partial Public Class Form1
                 Label1.Text = "Total Valid Email: " + CStr(totalvalidaddress)
                 Label2.Text = "Total Invalid Email: " + CStr(totalinvalidaddress)
                 Label3.Text = "Total Unknown Address: 0"
+                savevalues()
                 MsgBox("Procedure is completed.")
                 enableall()
                 ButtonItem14.Text = "Send Verifivation"

@@ -132,31 +132,45 @@ Public Class DialogTests
         End Try
     End Sub
 
-    ' checksave writes the list; its value file gets a line as insertvalue writes it (the program
-    ' itself never calls insertvalue). Opening the saved list reloads the rows with those values.
+    ' Issue 14: the run itself writes the value file, here a deep verification, whose mail server
+    ' column holds a comma. Opening the saved list reloads the rows with those values.
     <Fact>
     Public Sub SavedListReloadsWhatChecksaveSaved()
+        Dim old As Object() = {s.dnsname, s.serverurl, s.mailservernotfound, s.totalverification}
         Dim name As String = "DialogTests_saved"
         Dim saved As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Saved", name)
         If IO.File.Exists(saved & ".hsh") Then IO.File.Delete(saved & ".hsh")
-        Ui.Run(Sub()
-                   f.newdeleteall()
-                   f.ListView1.addall("anna@mail-ok.test,bert@mail-ok.test")
-               End Sub)
-        Ui.Click(f.ButtonItem23)
-        Ui.Type(name)
-        Assert.Equal("Procedure is completed.", Ui.Answer())
-        Ui.Run(Sub() f.ListView1.insertvalue(saved & "value.txt", "Valid,,Verify Syntax"))
-        Ui.Run(Sub() f.newdeleteall())
+        Try
+            s.dnsname = "127.0.0.1"
+            s.serverurl = False
+            s.mailservernotfound = "Invalid"
+            s.totalverification = 0
+            Ui.Run(Sub()
+                       f.newdeleteall()
+                       f.ListView1.addall("anna@mail-ok.test,zed@mail-ok.test")
+                   End Sub)
+            Dim offline As Boolean = Not Ui.Read(Function() f.CheckInetConnection(""))
+            Ui.Click(f.ButtonItem32)
+            If offline Then Ui.Answer("Yes")
+            Ui.Type(name)
+            Assert.Equal("The verification process is completed now", Ui.Answer())
+            Ui.Run(Sub() f.newdeleteall())
 
-        Ui.Click(f.ButtonItem54)
-        Dim d As RalraNia.SavedList = Ui.Dialog(Of RalraNia.SavedList)()
-        Ui.Run(Sub()
-                   d.ListBox1.SelectedItem = name
-                   d.ButtonX1.PerformClick()
-               End Sub)
-        Assert.Equal("Finished importing list", Ui.Answer())
-        Assert.Equal("anna@mail-ok.test mail-ok.test anna Valid  Verify Syntax|bert@mail-ok.test mail-ok.test bert", Ui.Read(Function() String.Join("|", f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(" ", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))))))
+            Ui.Click(f.ButtonItem54)
+            Dim d As RalraNia.SavedList = Ui.Dialog(Of RalraNia.SavedList)()
+            Ui.Run(Sub()
+                       d.ListBox1.SelectedItem = name
+                       d.ButtonX1.PerformClick()
+                   End Sub)
+            Assert.Equal("Finished importing list", Ui.Answer())
+            Assert.Equal({"anna@mail-ok.test|mail-ok.test|anna|Valid|Mailbox exists,mx1.mail-ok.test|Verify Email", "zed@mail-ok.test|mail-ok.test|zed|Invalid|Can't Retrieve|Verify Email"},
+                         Ui.Read(Function() f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))).ToArray()))
+        Finally
+            s.dnsname = CStr(old(0))
+            s.serverurl = CBool(old(1))
+            s.mailservernotfound = CStr(old(2))
+            s.totalverification = CInt(old(3))
+        End Try
     End Sub
 
     ' A second main window (its start-up timer stopped) exits by ButtonItem7; as feedbackviewed is

@@ -50,7 +50,7 @@ Public Class VerifyTests
         Start(f.ButtonItem23, "VerifyTests_syntax", False)
         Assert.Equal("Procedure is completed.", Ui.Answer())
         Assert.Equal({"anna@mail-ok.test", "no-at-sign", "bert@mail-ok.test"}, File.ReadAllLines(SavedFile("VerifyTests_syntax.hsh")))
-        Assert.Equal("", File.ReadAllText(SavedFile("VerifyTests_syntaxvalue.txt")))
+        Assert.Equal({"Valid,,Verify Syntax", "Invalid,,Verify Syntax", "Valid,,Verify Syntax"}, File.ReadAllLines(SavedFile("VerifyTests_syntaxvalue.txt")))
         Assert.Equal("Valid||Verify Syntax DarkGreen", Row(0))
         Assert.Equal("Invalid||Verify Syntax Red", Row(1))
         Assert.Equal("Valid||Verify Syntax DarkGreen", Row(2))
@@ -73,7 +73,7 @@ Public Class VerifyTests
         Ui.Answer("Yes")
         Assert.Equal("Procedure is completed.", Ui.Answer())
         Assert.Equal({"anna@mail-ok.test"}, File.ReadAllLines(SavedFile(name & ".hsh")))
-        Assert.Equal("", File.ReadAllText(SavedFile(name & "value.txt")))
+        Assert.Equal({"Valid,,Verify Syntax"}, File.ReadAllLines(SavedFile(name & "value.txt")))
     End Sub
 
     ' backthread 2 with five rows: three batches. The first batch was once joined with "<<Pattern>>"
@@ -95,6 +95,7 @@ Public Class VerifyTests
                 Assert.Equal("Invalid|Can't Retrieve|Verify Domain Red", Row(i))
             Next
             Assert.Equal("Total Valid Email: 2 Total Invalid Email: 3 40", Ui.Read(Function() f.Label1.Text & " " & f.Label2.Text & " " & f.ProgressBar1.Position))
+            Assert.Equal("Valid,mx.second-mail.test,Verify Domain", File.ReadAllLines(SavedFile("VerifyTests_domainvalue.txt"))(1))
 
             s.serverurl = True
             Rows("carla@second-mail.test", "dora@no-mx.test")
