@@ -18,18 +18,21 @@ Public Module Ui
     Public Function Main() As RalraNia.Form1
         SyncLock startLock
             If program Is Nothing Then
-                Dim shown As New ManualResetEventSlim
+                Dim loaded As New ManualResetEventSlim
                 Dim uiThread As New Thread(Sub()
                                                program = RalraNia.My.MyProject.Forms.Form1
-                                               AddHandler program.Shown, Sub() shown.Set()
+                                               ' Runs after the program's own handler, which closes the "please wait" window.
+                                               AddHandler program.BackgroundWorker10.RunWorkerCompleted, Sub() loaded.Set()
                                                Application.Run(program)
                                            End Sub)
                 uiThread.SetApartmentState(ApartmentState.STA)
                 uiThread.IsBackground = True
                 uiThread.Start()
-                shown.Wait()
-                ' The start-up sequence ends when the "please wait" window has closed again.
-                Assert.True(WaitFor(Function() Not program.Timer1.Enabled AndAlso Not Application.OpenForms.OfType(Of RalraNia.Form2).Any(Function(f) f.Visible), 60), "start-up did not end")
+                ' The start-up sequence (Timer1_Tick) ends when BackgroundWorker10 has loaded the known
+                ' domains and the "please wait" window has closed again. Nothing is sent to the window
+                ' before: under Mono it could run while the sequence shows a window. A first run on a
+                ' new machine is slow.
+                Assert.True(loaded.Wait(TimeSpan.FromMinutes(10)) AndAlso WaitFor(Function() Not Application.OpenForms.OfType(Of RalraNia.Form2).Any(Function(f) f.Visible), 60), "start-up did not end")
             End If
         End SyncLock
         Return program
