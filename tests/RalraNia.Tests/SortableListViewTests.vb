@@ -3,6 +3,10 @@ Imports System.Text.RegularExpressions
 Imports SortableListViewLib
 
 Public Class SortableListViewTests
+    ' The program's window comes first: the process's first control makes, on its thread, the control
+    ' that carries every BackgroundWorker's completion (WindowsFormsSynchronizationContext under Mono).
+    Private ReadOnly program As RalraNia.Form1 = Ui.Main()
+
     ' Raises the column events that a click on a header or a drag of a column raises.
     Private Class ClickableList
         Inherits SortableListView
