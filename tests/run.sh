@@ -17,4 +17,6 @@ out=tests/RalraNia.Tests/bin/Debug/net48
 cp "$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: //')"xunit.runner.console/2.9.3/tools/net48/* "$out/"
 cp 004_RalraNia/src/bin/Debug/net48/libwininet.so "$out/"
 export HOME="$(mktemp -d)" MONO_IOMAP=all http_proxy=http://127.0.0.1:${VERIFIER_PORT:-8642} RESOLV_CONF="$PWD/stubs/resolv.conf"
-cd "$out" && xvfb-run -a mono xunit.console.exe RalraNia.Tests.dll -noappdomain
+# -noreset: Mono opens the display once and closes it before it opens it for the windows; a server
+# reset between the two would refuse the second.
+cd "$out" && xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" mono xunit.console.exe RalraNia.Tests.dll -noappdomain
