@@ -40,15 +40,36 @@ Public Module Ui
 
     ''' <summary>Runs the action on the window's thread and waits for it.</summary>
     Public Sub Run(ByVal action As Action)
+        Settle()
         Main().Invoke(action)
     End Sub
 
+    ''' <summary>
+    ''' Under Mono an Invoke runs inside GetMessage, and a modal loop sees that its window has closed
+    ''' only after a real message; after an action that closed one, the next call would run inside it,
+    ''' before the code that showed the window goes on. So before each call the innermost message loop
+    ''' of the window's thread must be the main window's or that of a modal window still shown; a paint
+    ''' message lets a loop whose window has closed end.
+    ''' </summary>
+    Private Sub Settle()
+        Dim window As RalraNia.Form1 = Main()
+        Dim thread As Type = GetType(Application).GetNestedType("MWFThread", BindingFlags.NonPublic)
+        Assert.True(WaitFor(Function()
+                                Dim innermost As Form = CType(thread.GetProperty("Context").GetValue(thread.GetProperty("Current").GetValue(Nothing)), ApplicationContext).MainForm
+                                If innermost Is window OrElse innermost.Visible Then Return True
+                                window.Invalidate()
+                                Return False
+                            End Function), "a closed modal window's loop did not end")
+    End Sub
+
     Public Function Read(Of T)(ByVal value As Func(Of T)) As T
+        Settle()
         Return CType(Main().Invoke(value), T)
     End Function
 
     ''' <summary>Starts the action on the window's thread without waiting: for actions that open a modal window.</summary>
     Public Sub Post(ByVal action As Action)
+        Settle()
         Main().BeginInvoke(action)
     End Sub
 
