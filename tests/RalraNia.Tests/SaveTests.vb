@@ -41,8 +41,7 @@ Public Class SaveTests
                        Next
                        If ok Then options.ButtonX1.PerformClick() Else options.ButtonX2.PerformClick()
                    End Sub)
-            ' The handler goes on once the dialog has closed; the second call comes after it.
-            If Not ok AndAlso Ui.Read(Function() True) Then Return Ui.Read(Function() IO.File.Exists(file).ToString())
+            If Not ok Then Return Ui.Read(Function() IO.File.Exists(file).ToString())
             Assert.Equal("Successfully saved into file " & file, Ui.Answer())
         End If
         Return IO.File.ReadAllText(file).Replace(vbCrLf, vbLf)

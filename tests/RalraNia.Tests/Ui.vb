@@ -54,8 +54,9 @@ Public Module Ui
     Private Sub Settle()
         Dim window As RalraNia.Form1 = Main()
         Dim thread As Type = GetType(Application).GetNestedType("MWFThread", BindingFlags.NonPublic)
+        Dim current As PropertyInfo = thread.GetProperty("Current"), context As PropertyInfo = thread.GetProperty("Context")
         Assert.True(WaitFor(Function()
-                                Dim innermost As Form = CType(thread.GetProperty("Context").GetValue(thread.GetProperty("Current").GetValue(Nothing)), ApplicationContext).MainForm
+                                Dim innermost As Form = CType(context.GetValue(current.GetValue(Nothing)), ApplicationContext).MainForm
                                 If innermost Is window OrElse innermost.Visible Then Return True
                                 window.Invalidate()
                                 Return False
