@@ -28,7 +28,7 @@ Public Class Bal
     
     Public Function isregexvalid(ByVal emailid As String) As Boolean
 
-        If System.Text.RegularExpressions.Regex.IsMatch(emailid, emailregex1) Then
+        If System.Text.RegularExpressions.Regex.IsMatch(emailid, "^" & emailregex1 & "$") Then
             Return True
         Else
             Return False
@@ -172,7 +172,10 @@ lExitIsValidIPHost:
 
                     Next
                 End If
+                objMO.Dispose()
             Next
+            objMOC.Dispose()
+            objMOS.Dispose()
 
             Return strDNS
         Catch ex As Exception

@@ -126,15 +126,11 @@ Public Class Fal
                     ' A rule line must hold at least three comma-separated parts, as
                     ' "Contains,test,Invalid". With fewer parts, the index reads below throw.
                     ruleparts = str.Split(","c)
-                    ' checkrules reads all three lists by one shared index, so they only line up
-                    ' when every rule line has both a value and a mark.
+                    ' checkrules reads all three lists by one shared index, so an empty value or
+                    ' mark is kept too.
                     conditionarray.Add(ruleparts(0))
-                    If ruleparts(1) <> String.Empty Then
-                        valuearray.Add(ruleparts(1))
-                    End If
-                    If ruleparts(2) <> String.Empty Then
-                        markarray.Add(ruleparts(2))
-                    End If
+                    valuearray.Add(ruleparts(1))
+                    markarray.Add(ruleparts(2))
                 End If
             Next str
         End If
@@ -182,14 +178,14 @@ Public Class Fal
                 End If
             ElseIf dizi = "Starts with" Then
                 parts = emailadress.Split("@"c)
-                If LCase(parts(0)).Contains(valuearray.Item(i)) Then
+                If LCase(parts(0)).StartsWith(valuearray.Item(i)) Then
                     returnstr = markarray(i)
                     Return "checked," & returnstr
                 End If
             ElseIf dizi = "Ends with" Then
                 parts2 = emailadress.Split("@"c)
-                ' This takes the text after the first "@". An address without "@" throws here.
-                If LCase(parts2(1)).Contains(valuearray.Item(i)) Then
+                ' This takes the text after the last "@"; an address without "@" is taken whole.
+                If LCase(parts2(parts2.Length - 1)).EndsWith(valuearray.Item(i)) Then
                     returnstr = markarray(i)
                     Return "checked," & returnstr
                 End If

@@ -135,7 +135,7 @@ Partial Class FeedBack
         Me.CheckBoxX2.Font = New System.Drawing.Font("OCR A Extended", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CheckBoxX2.Location = New System.Drawing.Point(212, 53)
         Me.CheckBoxX2.Name = "CheckBoxX2"
-        Me.CheckBoxX2.Size = New System.Drawing.Size(0, 0)
+        Me.CheckBoxX2.Size = New System.Drawing.Size(78, 23)
         Me.CheckBoxX2.TabIndex = 2
         Me.CheckBoxX2.Text = "NO"
         '

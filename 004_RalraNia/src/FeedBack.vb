@@ -46,7 +46,7 @@ Public Class FeedBack
                         GroupPanel2.Visible = True
                         Exit Sub
                     Else
-                        Process.Start("IExplore.exe" & TextBoxX1.Text)
+                        Process.Start("IExplore.exe", TextBoxX1.Text)
                         ' Saved before closing so the flag lasts into the next run; every path
                         ' here that closes the dialog sets it.
                         My.Settings.feedbackviewed = True
@@ -59,13 +59,13 @@ Public Class FeedBack
                     MsgBox("Please fill the information required")
                     Exit Sub
                 Else
-                    Process.Start("mailto:feedback@mailbox.example?subject=COMPLAINT&amp;body=Kindly state your complaint  " & TextBoxX1.Text)
+                    Process.Start("mailto:feedback@mailbox.example?subject=COMPLAINT&body=Kindly state your complaint  " & Uri.EscapeDataString(TextBoxX1.Text))
                     My.Settings.feedbackviewed = True
                     My.Settings.Save()
                     Me.Close()
                 End If
             Case "CONTINUE SENDING OR PROCESSING MAILS / Skip Feedback "
-                Process.Start("mailto:feedback@mailbox.example?subject=FEEDBACK&amp;body=This software is really good and well built ")
+                Process.Start("mailto:feedback@mailbox.example?subject=FEEDBACK&body=This software is really good and well built ")
                 My.Settings.feedbackviewed = True
                 My.Settings.Save()
                 Me.Close()
@@ -108,7 +108,7 @@ Public Class FeedBack
                 MsgBox("Email address seems to be invalid..")
                 Exit Sub
             Else
-                Process.Start("mailto:feedback@mailbox.example?subject=" & TextBoxX3.Text & "&amp;body=" & TextBoxX2.Text & "&amp;body=" & TextBoxX1.Text)
+                Process.Start("mailto:feedback@mailbox.example?subject=" & Uri.EscapeDataString(TextBoxX3.Text) & "&body=" & Uri.EscapeDataString(TextBoxX2.Text & vbCrLf & TextBoxX1.Text))
                 My.Settings.feedbackviewed = True
                 My.Settings.Save()
                 Me.Close()

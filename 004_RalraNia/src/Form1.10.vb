@@ -181,7 +181,7 @@ Partial Public Class Form1
                 dnsaddr = temptext
                 If temptext = "cantfind" Then
                 Else
-                    If dnsaddr.Substring(0, 7) <> "Serving" Then
+                    If Not dnsaddr.StartsWith("Serving") Then
                         Exit For
                     Else
                         dnsaddr = "DNS Server Address"
@@ -416,6 +416,7 @@ Partial Public Class Form1
             resp = wreq.GetResponse()
             sr = New System.IO.StreamReader(resp.GetResponseStream)
             sourcecodetext = sr.ReadToEnd()
+            sr.Close()
             sourcecodetext = sourcecodetext.Trim
             ' The two lists are downloaded only when the server's version text differs from
             ' currentdatabasever.
@@ -427,17 +428,19 @@ Partial Public Class Form1
                 resp = wreq.GetResponse()
                 sr = New System.IO.StreamReader(resp.GetResponseStream)
                 sourcecodetext = sr.ReadToEnd()
+                sr.Close()
                 ' The text is split on CR only, so any LF stays with the following line. The Trim
                 ' on reload strips this leftover whitespace.
                 linearray = sourcecodetext.Split(Chr(13))
-                System.IO.File.WriteAllLines(Application.StartupPath + "emailcheckit.log", linearray)
+                System.IO.File.WriteAllLines(Application.StartupPath + "\emailcheckit.log", linearray)
                 wreq = System.Net.WebRequest.Create("http://www.softwarehouse.example/cgi-bin/mxrecord.log")
                 wreq.Timeout = 100000
                 resp = wreq.GetResponse()
                 sr = New System.IO.StreamReader(resp.GetResponseStream)
                 sourcecodetext = sr.ReadToEnd()
+                sr.Close()
                 linearray = sourcecodetext.Split(Chr(13))
-                System.IO.File.WriteAllLines(Application.StartupPath + "mxrecord.log", linearray)
+                System.IO.File.WriteAllLines(Application.StartupPath + "\mxrecord.log", linearray)
 
                 ' The new version is saved only after both files are written. A failed download is
                 ' retried at the next start.
@@ -454,8 +457,8 @@ Partial Public Class Form1
         ' an earlier run.
         Dim emailcheckitarray As String()
         Dim mxrecordarray As String()
-        emailcheckitarray = System.IO.File.ReadAllLines(Application.StartupPath + "emailcheckit.log")
-        mxrecordarray = System.IO.File.ReadAllLines(Application.StartupPath + "mxrecord.log")
+        emailcheckitarray = System.IO.File.ReadAllLines(Application.StartupPath + "\emailcheckit.log")
+        mxrecordarray = System.IO.File.ReadAllLines(Application.StartupPath + "\mxrecord.log")
         Dim itemline As String
         For Each itemline In emailcheckitarray
             itemline = itemline.Trim
@@ -478,23 +481,23 @@ Partial Public Class Form1
         Dim checkupdateonload As New updateclass.update
         Dim updatestatus = checkupdateonload.checkforupdate()
         If updatestatus = True Then
-            ' When there is no update, Result stays Nothing, and the completion handler takes its
-            ' "latest version" branch.
-            e.Result = "success"
+            ' The checked object, with the update's version and size; when there is no update,
+            ' Result stays Nothing, and the completion handler takes its "latest version" branch.
+            e.Result = checkupdateonload
 
 
         End If
     End Sub
 
     Private Sub BackgroundWorker11_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker11.RunWorkerCompleted
-        Dim checkupdateonload As New updateclass.update
+        Dim checkupdateonload As updateclass.update = e.Result
         Dim result As DialogResult
-        If e.Result = "success" Then
+        If checkupdateonload IsNot Nothing Then
             Form2.Hide()
             Dim uptext As String = "Update Available, Latest Version: " & checkupdateonload.progver.ToString & " Size of update: " & checkupdateonload.updatesize.ToString
             result = MsgBox(uptext, 4)
             If result = DialogResult.Yes Then
-                BackgroundWorker12.RunWorkerAsync()
+                BackgroundWorker12.RunWorkerAsync(checkupdateonload)
                 Form2.ShowDialog(Me)
             End If
         Else
@@ -504,7 +507,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub BackgroundWorker12_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker12.DoWork
-        Dim getnowupdate As New updateclass.update
+        ' The object that BackgroundWorker11 checked: updatenow needs its deployment.
+        Dim getnowupdate As updateclass.update = e.Argument
         ' Result is preset to False before the update runs.
         e.Result = False
         e.Result = getnowupdate.updatenow()

@@ -270,6 +270,11 @@ next1:
     Private Sub ListView1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListView1.DragEnter
         Dim lstFiles() As String
         lstFiles = e.Data.GetData(DataFormats.FileDrop)
+        ' Text and other data that are not files hold no file list, and are refused.
+        If lstFiles Is Nothing Then
+            e.Effect = DragDropEffects.None
+            Exit Sub
+        End If
         Dim myextension As String
         myextension = My.Computer.FileSystem.GetFileInfo(lstFiles(0)).Extension
 

@@ -42,8 +42,8 @@ Partial Public Class Form1
 
 
         ' A URL shorter than 10 characters counts as unset and is fetched once from the update
-        ' server. The result, or the fallback on failure, is written to freeserverurl and saved in
-        ' either edition. That makes the value long enough to skip this download on later runs.
+        ' server. The result, or the fallback on failure, is saved to the setting that this
+        ' edition reads. That makes the value long enough to skip this download on later runs.
         If globalcheckurl.Length < 10 Then
             Dim request As HttpWebRequest
             Dim response As HttpWebResponse = Nothing
@@ -55,6 +55,8 @@ Partial Public Class Form1
                 response = DirectCast(request.GetResponse(), HttpWebResponse)
                 reader = New StreamReader(response.GetResponseStream())
                 globalcheckurl = reader.ReadToEnd()
+                reader.Close()
+                response.Close()
 
 
             Catch ex As Exception
@@ -66,7 +68,7 @@ Partial Public Class Form1
                 ' is not tried again.
                 globalcheckurl = "invalidserver.example"
             End Try
-            My.Settings.freeserverurl = globalcheckurl
+            If My.Settings.Fullversion Then My.Settings.pageurl = globalcheckurl Else My.Settings.freeserverurl = globalcheckurl
             My.Settings.Save()
         End If
 
@@ -107,7 +109,7 @@ Partial Public Class Form1
 
                             If str <> "127.0.0.1" Then
                                 dnsaddr = str
-                                If dnsaddr.Substring(0, 7) <> "0.0.0.0" Then
+                                If Not dnsaddr.StartsWith("0.0.0.0") Then
                                     Exit For
                                 Else
                                     dnsaddr = "127.0.0.1"
@@ -133,7 +135,7 @@ Partial Public Class Form1
 
                         If str <> "127.0.0.1" Then
                             dnsaddr = str
-                            If dnsaddr.Substring(0, 7) <> "0.0.0.0" Then
+                            If Not dnsaddr.StartsWith("0.0.0.0") Then
                                 Exit For
                             Else
                                 dnsaddr = "127.0.0.1"
@@ -305,7 +307,7 @@ Partial Public Class Form1
 
                                 If str <> "127.0.0.1" Then
                                     dnsaddr = str
-                                    If dnsaddr.Substring(0, 7) <> "0.0.0.0" Then
+                                    If Not dnsaddr.StartsWith("0.0.0.0") Then
                                         Exit For
                                     Else
                                         dnsaddr = "127.0.0.1"
@@ -327,7 +329,7 @@ Partial Public Class Form1
 
                             If str <> "127.0.0.1" And str <> "" Then
                                 dnsaddr = str
-                                If dnsaddr.Substring(0, 7) <> "0.0.0.0" Then
+                                If Not dnsaddr.StartsWith("0.0.0.0") Then
                                     Exit For
                                 Else
                                     dnsaddr = "127.0.0.1"

@@ -56,7 +56,7 @@ Partial Public Class Form1
                             If temp <> "Nothing" Then
                                 dnsaddr = temp
                                 '''''DEFAULT NAMESERVER IS NOT SUPPORTING REVERSE DNS LU BECAUSE OF THAT I USE TO LOOK UP NEXT
-                                If dnsaddr.Substring(0, 7) = "192.168" Then
+                                If dnsaddr.StartsWith("192.168") Then
                                     dnsaddr = "205.152.37.23"
                                 End If
                                 Exit For
@@ -76,7 +76,7 @@ Partial Public Class Form1
                         If temp <> "Nothing" Then
                             dnsaddr = temp
                             '''''DEFAULT NAMESERVER IS NOT SUPPORTING REVERSE DNS LU BECAUSE OF THAT I USE TO LOOK UP NEXT
-                            If dnsaddr.Substring(0, 7) = "192.168" Then
+                            If dnsaddr.StartsWith("192.168") Then
                                 dnsaddr = "205.152.37.23"
                             End If
                             Exit For
@@ -109,8 +109,7 @@ Partial Public Class Form1
                 End If
                 ' A stored check URL shorter than 10 characters counts as unset. It is fetched
                 ' from the web service, and if that fails the fixed service address is used.
-                ' Either result is written to freeserverurl and saved, in the full version as
-                ' well.
+                ' Either result is saved to the setting that this edition reads.
                 If globalcheckurl.Length < 10 Then
                     Dim request1 As WebRequest
                     Dim response1 As WebResponse = Nothing
@@ -122,6 +121,8 @@ Partial Public Class Form1
                         Dim reader1 As New StreamReader(response1.GetResponseStream)
                         ' The whole response body becomes the check URL as read, with no trimming.
                         globalcheckurl = reader1.ReadToEnd
+                        reader1.Close()
+                        response1.Close()
                     Catch
                         If Not (response1 Is Nothing) Then
                             response1.Close()
@@ -129,7 +130,7 @@ Partial Public Class Form1
                         MsgBox("There is a problem with your internet connection or Our webservice is temporarily offline. It will be solved as soon as possible. Please try again in some minutes. We apologize for the inconvinience ")
                         globalcheckurl = "http://www.verifier-service.example/"
                     End Try
-                    My.Settings.freeserverurl = globalcheckurl
+                    If My.Settings.Fullversion Then My.Settings.pageurl = globalcheckurl Else My.Settings.freeserverurl = globalcheckurl
                     My.Settings.Save()
 
                 End If
@@ -179,7 +180,7 @@ Partial Public Class Form1
                                 If temp1 <> "Nothing" Then
                                     dnsaddr = temp1
                                     '''''DEFAULT NAMESERVER IS NOT SUPPORTING REVERSE DNS LU BECAUSE OF THAT I USE TO LOOK UP NEXT
-                                    If dnsaddr.Substring(0, 7) = "192.168" Then
+                                    If dnsaddr.StartsWith("192.168") Then
                                         dnsaddr = "205.152.37.23"
                                     End If
                                     Exit For
@@ -196,7 +197,7 @@ Partial Public Class Form1
                             If temp1 <> "Nothing" Then
                                 dnsaddr = temp1
                                 '''''DEFAULT NAMESERVER IS NOT SUPPORTING REVERSE DNS LU BECAUSE OF THAT I USE TO LOOK UP NEXT
-                                If dnsaddr.Substring(0, 7) = "192.168" Then
+                                If dnsaddr.StartsWith("192.168") Then
                                     dnsaddr = "205.152.37.23"
                                 End If
                                 Exit For
@@ -237,6 +238,8 @@ Partial Public Class Form1
                             response1 = request1.GetResponse()
                             Dim reader1 As New StreamReader(response1.GetResponseStream)
                             globalcheckurl = reader1.ReadToEnd
+                            reader1.Close()
+                            response1.Close()
                         Catch
                             If Not (response1 Is Nothing) Then
                                 response1.Close()
@@ -244,7 +247,7 @@ Partial Public Class Form1
                             MsgBox("There is a problem with your internet connection or Our webservice is temporarily offline. It will be solved as soon as possible. Please try again in some minutes. We apologize for the inconvinience ")
                             globalcheckurl = "http://www.verifier-service.example/"
                         End Try
-                        My.Settings.freeserverurl = globalcheckurl
+                        If My.Settings.Fullversion Then My.Settings.pageurl = globalcheckurl Else My.Settings.freeserverurl = globalcheckurl
                         My.Settings.Save()
 
 
@@ -276,8 +279,8 @@ Partial Public Class Form1
                 If donotcheck Then
                     ' The Count > 5 test guards the read of column 5, which holds the "Deep
                     ' Verified" mark.
-                    If ListView1.Items(totallistcount).SubItems.Count > 5 Then
-                        If ListView1.Items(totallistcount).SubItems(5).Text = "Deep Verified" Then
+                    If ListView1.Items(x).SubItems.Count > 5 Then
+                        If ListView1.Items(x).SubItems(5).Text = "Deep Verified" Then
                             Continue For
                         Else
                             Try
@@ -337,8 +340,8 @@ Partial Public Class Form1
             For x As Integer = id To ListView1.Items.Count - 1
 
                 If donotcheck Then
-                    If ListView1.Items(totallistcount).SubItems.Count > 5 Then
-                        If ListView1.Items(totallistcount).SubItems(5).Text = "Deep Verified" Then
+                    If ListView1.Items(x).SubItems.Count > 5 Then
+                        If ListView1.Items(x).SubItems(5).Text = "Deep Verified" Then
                             Continue For
                         Else
                             Try

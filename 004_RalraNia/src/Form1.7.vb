@@ -54,9 +54,8 @@ Partial Public Class Form1
                     Dim test As Microsoft.VisualBasic.MsgBoxResult
                     test = MsgBox(CULTURE_DO_YOU_WANT_TO_SOVERWRITE_THIS_FILE, MsgBoxStyle.YesNo)
                     If test = MsgBoxResult.Yes Then
-                        ' The old file is deleted before the options dialog opens, so if no save
-                        ' follows, no file is left.
-                        File.Delete(SaveFileDialog1.FileName)
+                        ' The old file is deleted only when the options dialog goes on to save, so
+                        ' a cancel there keeps it.
                     Else
                         ' Declining the overwrite skips the save entirely.
                         GoTo 7752
@@ -66,6 +65,7 @@ Partial Public Class Form1
                 ' The file is written only when saveoptionvalue is 1. It is read right after the
                 ' modal options dialog closes.
                 If saveoptionvalue = 1 Then
+                    File.Delete(SaveFileDialog1.FileName)
                     ListView1.savevalidastext(SaveFileDialog1.FileName, SaveOption.CheckBox1.Checked, SaveOption.CheckBox2.Checked, SaveOption.CheckBox3.Checked, SaveOption.CheckBox4.Checked)
                     MsgBox(CULTURE_SUCCESSFULLY_SAVE_INTO_FILE & SaveFileDialog1.FileName)
                 End If
@@ -87,13 +87,14 @@ Partial Public Class Form1
                     Dim test As Microsoft.VisualBasic.MsgBoxResult
                     test = MsgBox(CULTURE_DO_YOU_WANT_TO_SOVERWRITE_THIS_FILE1, MsgBoxStyle.YesNo)
                     If test = MsgBoxResult.Yes Then
-                        File.Delete(SaveFileDialog1.FileName)
+                        ' Deleted only when the options dialog goes on to save.
                     Else
                         GoTo 7753
                     End If
                 End If
                 SaveOption.ShowDialog(Me)
                 If saveoptionvalue = 1 Then
+                    File.Delete(SaveFileDialog1.FileName)
                     ListView1.savevalidascsv(SaveFileDialog1.FileName, SaveOption.CheckBox1.Checked, SaveOption.CheckBox2.Checked, SaveOption.CheckBox3.Checked, SaveOption.CheckBox4.Checked)
                     MsgBox(CULTURE_SUCCESSFULLY_SAVE_INTO1 & SaveFileDialog1.FileName)
                 End If
@@ -113,13 +114,14 @@ Partial Public Class Form1
                     Dim test As Microsoft.VisualBasic.MsgBoxResult
                     test = MsgBox(CULTURE_DO_YOU_WANT_TO_SOVERWRITE_THIS_FILE2, MsgBoxStyle.YesNo)
                     If test = MsgBoxResult.Yes Then
-                        File.Delete(SaveFileDialog1.FileName)
+                        ' Deleted only when the options dialog goes on to save.
                     Else
                         GoTo 8462
                     End If
                 End If
                 SaveOption.ShowDialog(Me)
                 If saveoptionvalue = 1 Then
+                    File.Delete(SaveFileDialog1.FileName)
                     ListView1.savevalidasexcel(SaveFileDialog1.FileName, SaveOption.CheckBox1.Checked, SaveOption.CheckBox2.Checked, SaveOption.CheckBox3.Checked, SaveOption.CheckBox4.Checked)
 
                     MsgBox(CULTURE_SUCCESSFULLY_SAVE_INTO2 & SaveFileDialog1.FileName)
@@ -140,13 +142,14 @@ Partial Public Class Form1
                     Dim test As Microsoft.VisualBasic.MsgBoxResult
                     test = MsgBox(CULTURE_DO_YOU_WANT_TO_SOVERWRITE_THIS_FILE3, MsgBoxStyle.YesNo)
                     If test = MsgBoxResult.Yes Then
-                        File.Delete(SaveFileDialog1.FileName)
+                        ' Deleted only when the options dialog goes on to save.
                     Else
                         GoTo 8463
                     End If
                 End If
                 SaveOption.ShowDialog(Me)
                 If saveoptionvalue = 1 Then
+                    File.Delete(SaveFileDialog1.FileName)
                     ListView1.savevalidasrtf(SaveFileDialog1.FileName, SaveOption.CheckBox1.Checked, SaveOption.CheckBox2.Checked, SaveOption.CheckBox3.Checked, SaveOption.CheckBox4.Checked)
 
                     MsgBox(CULTURE_SUCCESSFULLY_SAVE_INTO3 & SaveFileDialog1.FileName)
@@ -166,13 +169,14 @@ Partial Public Class Form1
                     Dim test As Microsoft.VisualBasic.MsgBoxResult
                     test = MsgBox(CULTURE_DO_YOU_WANT_TO_SOVERWRITE_THIS_FILE4, MsgBoxStyle.YesNo)
                     If test = MsgBoxResult.Yes Then
-                        File.Delete(SaveFileDialog1.FileName)
+                        ' Deleted only when the options dialog goes on to save.
                     Else
                         GoTo 8466
                     End If
                 End If
                 SaveOption.ShowDialog(Me)
                 If saveoptionvalue = 1 Then
+                    File.Delete(SaveFileDialog1.FileName)
                     ListView1.savevalidashtml(SaveFileDialog1.FileName, SaveOption.CheckBox1.Checked, SaveOption.CheckBox2.Checked, SaveOption.CheckBox3.Checked, SaveOption.CheckBox4.Checked)
 
                     MsgBox(CULTURE_SUCCESSFULLY_SAVE_INTO4 & SaveFileDialog1.FileName)

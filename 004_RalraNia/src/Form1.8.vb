@@ -91,6 +91,9 @@ Partial Public Class Form1
                         If donotcheck = True Then
                             If ListView1.Items(loop2).SubItems.Count > 5 Then
                                 If ListView1.Items(loop2).SubItems(5).Text <> "Prevent Check" Then
+                                    ' A row to skip after rows already in the batch ends the batch;
+                                    ' it is skipped when the next batch starts at it.
+                                    If loop2 > totallistcount1 Then Exit For
                                     ' Both counters advance by one without a lookup, and the jump
                                     ' back to the progress update builds a new batch from the
                                     ' advanced position.
@@ -139,6 +142,7 @@ Partial Public Class Form1
                         If donotcheck = True Then
                             If ListView1.Items(loop2).SubItems.Count > 5 Then
                                 If ListView1.Items(loop2).SubItems(5).Text <> "Prevent Check" Then
+                                    If loop2 > totallistcount1 Then Exit For
                                     totallistcount = totallistcount + 1
                                     totallistcount1 = totallistcount1 + 1
                                     If My.Settings.Fullversion Then GoTo 410
@@ -211,15 +215,15 @@ Partial Public Class Form1
                 Dim result As Bdev.Net.Dns.MXRecord()
                 result = Bdev.Net.Dns.Resolver.MXLookup(domain, ipaddress)
                 For loop2 As Integer = 0 To result.Length - 1
-                    ' Zero means nothing is picked yet, so the record with the largest Preference
-                    ' is kept and a record with Preference 0 is replaced by the one after it;
-                    ' preferences 10 and 20 keep the 20.
+                    ' Zero means nothing is picked yet, so the record with the smallest Preference
+                    ' (the primary server) is kept and a record with Preference 0 is replaced by
+                    ' the one after it; preferences 10 and 20 keep the 10.
                     If priority = 0 Then
                         priority = result(loop2).Preference
                         finalmx = result(loop2).DomainName
                     Else
 
-                        If result(loop2).Preference > priority Then
+                        If result(loop2).Preference < priority Then
                             priority = result(loop2).Preference
                             finalmx = result(loop2).DomainName
                         End If
@@ -262,7 +266,7 @@ Partial Public Class Form1
                     finalmx = result(loop2).DomainName
                 Else
 
-                    If result(loop2).Preference > priority Then
+                    If result(loop2).Preference < priority Then
                         priority = result(loop2).Preference
                         finalmx = result(loop2).DomainName
                     End If
@@ -432,8 +436,10 @@ Partial Public Class Form1
                 ShowLoadAlert("Procedure is completed.")
             End If
         Catch
-            ' Any error here ends the run without a message and re-enables the controls.
+            ' Any error here ends the run with the termination message and re-enables the controls.
+            MsgBox("Email Address Verification has been terminated.")
             enableall()
+            ButtonItem14.Text = "Send Verifivation"
             Exit Sub
 
         End Try
@@ -456,9 +462,9 @@ Partial Public Class Form1
             e.Cancel = True
         End If
 
-        ' Commas, CR and LF are split separately, so each CRLF leaves an empty entry, and every
-        ' entry, empty or not, becomes a list row.
-        Dim allwords() As String = input.Split(delim)
+        ' Commas, CR and LF are split separately; the empty entries between them (as in each
+        ' CRLF) are dropped, and every other entry becomes a list row.
+        Dim allwords() As String = input.Split(delim, StringSplitOptions.RemoveEmptyEntries)
         input = ""
         Dim totalword As Integer = allwords.Length
         Dim currentword As Integer = 0

@@ -165,8 +165,10 @@ ErorrHandler:
                 End If
 
                 ' Invoke runs the ListView update on the UI thread. It blocks this worker until
-                ' the row has been added.
-                Me.Invoke(New importoutlookDelegate(AddressOf importoutlookbackground), str)
+                ' the row has been added. A contact without an address (no "@") gives no row.
+                If InStr(cont.Email1Address, "@") > 0 Then
+                    Me.Invoke(New importoutlookDelegate(AddressOf importoutlookbackground), str)
+                End If
 
                 ' Percent done: with 40 contacts, ctr 10 reports 25 and the last contact reports
                 ' 100.
@@ -181,6 +183,8 @@ ErorrHandler:
             app = Nothing
 
         Catch
+            ' The import did not end, so the completion does not report it as done.
+            hasoutlookimported = False
             MsgBox("Outlook Not Found")
 
         End Try
@@ -279,6 +283,10 @@ ErorrHandler:
         If BackgroundWorker4.IsBusy = True Then
             cancelflag = True
             BackgroundWorker4.CancelAsync()
+        End If
+        If BackgroundWorker6.IsBusy = True Then
+            ' The Outlook loop reads cancelflag alone; this worker takes no CancelAsync.
+            cancelflag = True
         End If
         If BackgroundWorker7.IsBusy = True Then
             cancelflag = True
@@ -396,7 +404,7 @@ ErorrHandler:
         ' totallistcount counts checked addresses. totallistcount2 is the ListView row handed to
         ' addvalidmx/addinvalidmx and to the next run.
         totallistcount += 1
-        totallistcount2 += 2
+        totallistcount2 += 1
 
         ' Percent of rows done: 200 rows with 50 checked gives (100 / 200) * 50 = 25.
         ToolStripProgressBar1.Value = (100 / ListView1.Items.Count()) * totallistcount

@@ -185,5 +185,5 @@ Partial Public Class Form1
     ''' Aliased to the ANSI entry point, so lpszUrl is marshalled as an ANSI string, and characters
     ''' outside the current code page are lost on the way.
     ''' </summary>
-    Private Declare Function InternetCheckConnection Lib "wininet.dll" Alias "InternetCheckConnectionA" (ByVal lpszUrl As String, ByVal dwFlags As Long, ByVal dwReserved As Long) As Long
+    Private Declare Function InternetCheckConnection Lib "wininet.dll" Alias "InternetCheckConnectionA" (ByVal lpszUrl As String, ByVal dwFlags As Integer, ByVal dwReserved As Integer) As Integer
 End Class

@@ -137,13 +137,12 @@ Public Class wizard
                             SaveFileDialog1.ShowDialog()
 
                             If Me.SaveFileDialog1.FileName <> "" Then
-                                ' An existing file is deleted here, once the user confirms. This
-                                ' happens before the save options dialog is shown.
+                                ' An existing file is deleted once the user confirms, and only
+                                ' when the save options dialog goes on to export.
                                 If File.Exists(SaveFileDialog1.FileName) = True Then
                                     Dim res As MsgBoxResult
                                     res = MsgBox("This file already exists. Do you wish to overwrite?", vbYesNo)
                                     If res = vbYes Then
-                                        File.Delete(SaveFileDialog1.FileName)
                                     Else
                                         ' Declining the overwrite leaves the whole handler. The
                                         ' wizard stays open with the options visible.
@@ -155,6 +154,7 @@ Public Class wizard
                                 ' export runs only when that value is 1.
                                 SaveOption.ShowDialog(Me)
                                 If Form1.saveoptionvalue = 1 Then
+                                    File.Delete(SaveFileDialog1.FileName)
                                     ' The four SaveOption check boxes are passed in order,
                                     ' CheckBox1 to CheckBox4. The same order is used for every
                                     ' export format below.
@@ -180,13 +180,14 @@ Public Class wizard
                                     Dim res As MsgBoxResult
                                     res = MsgBox("This file already exists. Do you wish to overwrite?", vbYesNo)
                                     If res = vbYes Then
-                                        File.Delete(SaveFileDialog1.FileName)
+                                        ' Deleted only when the options dialog goes on to export.
                                     Else
                                         Exit Sub
                                     End If
                                 End If
                                 SaveOption.ShowDialog(Me)
                                 If Form1.saveoptionvalue = 1 Then
+                                    File.Delete(SaveFileDialog1.FileName)
                                     Form1.ListView1.savevalidascsv(Me.SaveFileDialog1.FileName, SaveOption.CheckBox1.Checked, SaveOption.CheckBox2.Checked, SaveOption.CheckBox3.Checked, SaveOption.CheckBox4.Checked)
 
                                     GroupBox2.Visible = True
@@ -207,13 +208,14 @@ Public Class wizard
                                     Dim res As MsgBoxResult
                                     res = MsgBox("This file already exists. Do you wish to overwrite?", vbYesNo)
                                     If res = vbYes Then
-                                        File.Delete(SaveFileDialog1.FileName)
+                                        ' Deleted only when the options dialog goes on to export.
                                     Else
                                         Exit Sub
                                     End If
                                 End If
                                 SaveOption.ShowDialog(Me)
                                 If Form1.saveoptionvalue = 1 Then
+                                    File.Delete(SaveFileDialog1.FileName)
                                     Form1.ListView1.savevalidasexcel(Me.SaveFileDialog1.FileName, SaveOption.CheckBox1.Checked, SaveOption.CheckBox2.Checked, SaveOption.CheckBox3.Checked, SaveOption.CheckBox4.Checked)
 
                                     GroupBox2.Visible = True
@@ -233,13 +235,14 @@ Public Class wizard
                                     Dim res As MsgBoxResult
                                     res = MsgBox("This file already exists. Do you wish to overwrite?", vbYesNo)
                                     If res = vbYes Then
-                                        File.Delete(SaveFileDialog1.FileName)
+                                        ' Deleted only when the options dialog goes on to export.
                                     Else
                                         Exit Sub
                                     End If
                                 End If
                                 SaveOption.ShowDialog(Me)
                                 If Form1.saveoptionvalue = 1 Then
+                                    File.Delete(SaveFileDialog1.FileName)
                                     Form1.ListView1.savevalidasrtf(Me.SaveFileDialog1.FileName, SaveOption.CheckBox1.Checked, SaveOption.CheckBox2.Checked, SaveOption.CheckBox3.Checked, SaveOption.CheckBox4.Checked)
 
                                     GroupBox2.Visible = True
@@ -259,13 +262,14 @@ Public Class wizard
                                     Dim res As MsgBoxResult
                                     res = MsgBox("This file already exists. Do you wish to overwrite?", vbYesNo)
                                     If res = vbYes Then
-                                        File.Delete(SaveFileDialog1.FileName)
+                                        ' Deleted only when the options dialog goes on to export.
                                     Else
                                         Exit Sub
                                     End If
                                 End If
                                 SaveOption.ShowDialog(Me)
                                 If Form1.saveoptionvalue = 1 Then
+                                    File.Delete(SaveFileDialog1.FileName)
 
                                     Form1.ListView1.savevalidashtml(Me.SaveFileDialog1.FileName, SaveOption.CheckBox1.Checked, SaveOption.CheckBox2.Checked, SaveOption.CheckBox3.Checked, SaveOption.CheckBox4.Checked)
 

@@ -828,11 +828,12 @@ Partial Public Class SortableListView
             Dim item_x As ListViewItem = DirectCast(x, ListViewItem)
             Dim item_y As ListViewItem = DirectCast(y, ListViewItem)
 
-            ' Compare the two items.
+            ' Compare the two items. A culture comparison may ignore the null characters that
+            ' separate the columns, so the comparison is ordinal (ignoring case).
             If item_x.ListView.Sorting = SortOrder.Ascending Then
-                Return String.Compare(ItemString(item_x), ItemString(item_y))
+                Return String.Compare(ItemString(item_x), ItemString(item_y), StringComparison.OrdinalIgnoreCase)
             Else
-                Return -String.Compare(ItemString(item_x), ItemString(item_y))
+                Return -String.Compare(ItemString(item_x), ItemString(item_y), StringComparison.OrdinalIgnoreCase)
             End If
         End Function
 

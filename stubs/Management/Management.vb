@@ -8,6 +8,7 @@ Imports System.Net.NetworkInformation
 Namespace System.Management
 
     Public Class ManagementObjectSearcher
+        Implements IDisposable
         Private ReadOnly queryText As String
 
         Public Sub New(ByVal queryString As String)
@@ -40,13 +41,22 @@ Namespace System.Management
             If servers.Count = 0 Then Return Nothing
             Return servers.ToArray()
         End Function
+
+        ''' <summary>Nothing is held here; WMI's objects release their native handles.</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 
     Public Class ManagementObjectCollection
         Inherits List(Of ManagementObject)
+        Implements IDisposable
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 
     Public Class ManagementObject
+        Implements IDisposable
         Private ReadOnly properties As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
 
         Default Public Property Item(ByVal propertyName As String) As Object
@@ -59,6 +69,9 @@ Namespace System.Management
                 properties(propertyName) = value
             End Set
         End Property
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 
 End Namespace

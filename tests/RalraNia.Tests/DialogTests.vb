@@ -186,6 +186,8 @@ Public Class DialogTests
         Ui.Click(second.ButtonItem7)
         Dim fb As RalraNia.FeedBack = Ui.Dialog(Of RalraNia.FeedBack)()
         Try
+            ' NO can be seen and clicked beside YES.
+            Assert.Equal(Ui.Read(Function() fb.CheckBoxX1.Size), Ui.Read(Function() fb.CheckBoxX2.Size))
             Assert.Equal("Could you please verify your response ?", Ui.Read(Function()
                                                                                  fb.CheckBoxX1.Checked = True
                                                                                  Return fb.LabelX1.Text

@@ -42,6 +42,10 @@ Public Class FalTests
         Assert.Equal("checked,starts", fal.checkrules("noreply@x.com"))
         Assert.Equal("checked,lacks", fal.checkrules("root@localhost"))
         Assert.Equal("checked,ends", fal.checkrules("ann@example.org"))
+        ' A prefix and a suffix, not a part within: these fall through to the last rule.
+        Assert.Equal("checked,unequal", fal.checkrules("ann.noreply@x.com"))
+        Assert.Equal("checked,unequal", fal.checkrules("ann@example.org.uk"))
+        Assert.Equal("checked,ends", fal.checkrules("www.example.org"))
         Assert.Equal("checked,unequal", fal.checkrules("ann@b.com"))
         Assert.Equal("Not checked,Valid", fal.checkrules("keep@ok.com"))
         Directory.Delete(folder, True)

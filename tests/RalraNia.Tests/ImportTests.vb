@@ -129,11 +129,11 @@ Public Class ImportTests
     End Sub
 
     ' Issue 8, mend 4: a contact got a second row instead of its name; without a first name the part
-    ' before "@" is the name.
+    ' before "@" is the name. A contact without an address gives no row (it once ended the import).
     <Fact>
     Public Sub OutlookContactsBecomeRowsWithTheirNames()
         Try
-            Environment.SetEnvironmentVariable("OUTLOOK_CONTACTS", MakeFile("contacts.txt", "anna@outlook.test,Anna", "bert@outlook.test"))
+            Environment.SetEnvironmentVariable("OUTLOOK_CONTACTS", MakeFile("contacts.txt", "anna@outlook.test,Anna", ",Carl", "bert@outlook.test"))
             Ui.Click(f.ButtonItem41)
             Assert.Equal("Process Completed, Outlook contact has been imported", Ui.Answer())
             Assert.Equal({"anna@outlook.test|outlook.test|Anna", "bert@outlook.test|outlook.test|bert"}, Rows())
@@ -149,9 +149,13 @@ Public Class ImportTests
         End Try
     End Sub
 
+    ' Dragged text, not a file, is refused (it once threw in DragEnter).
     <Fact>
     Public Sub ADroppedFileReplacesTheList()
         Ui.Run(Sub() f.ListView1.addall("old@list.test"))
+        Dim text As New DragEventArgs(New DataObject(DataFormats.Text, "anna@drop.test"), 0, 0, 0, DragDropEffects.All, DragDropEffects.Link)
+        Ui.Run(Sub() GetType(Control).GetMethod("OnDragEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.ListView1, {text}))
+        Assert.Equal(DragDropEffects.None, text.Effect)
         Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {MakeFile("drop.txt", "anna@drop.test")}), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
         Ui.Post(Sub()
                     For Each raise As String In {"OnDragEnter", "OnDragDrop"}

@@ -64,13 +64,15 @@ Public Class SaveTests
         Assert.EndsWith("</TABLE></BODY></HTML>" & vbLf, html)
     End Sub
 
-    ' Cancel in SaveOption writes nothing; an existing file is kept on No and replaced on Yes.
+    ' Cancel in SaveOption writes nothing; an existing file is kept on No, and on Yes is replaced
+    ' only when SaveOption goes on to save.
     <Fact>
     Public Sub CancelWritesNothingAndAnExistingFileIsOverwrittenOnlyOnYes()
         MarkedRows()
         Assert.Equal("False", Save(f.SaveAsTextFileToolStripMenuItem, "cancel.txt", "Valid", False))
         File.WriteAllText(Path.Combine(folder, "old.csv"), "old")
         Assert.Equal("old", Save(f.SaveAsCSVFileToolStripMenuItem, "old.csv", "Valid", overwrite:="No"))
+        Assert.Equal("True", Save(f.SaveAsCSVFileToolStripMenuItem, "old.csv", "Valid", False, "Yes"))
         Assert.Equal("Email Address,Probable Name,Result" & vbLf & "good@a.test,good,Valid" & vbLf, Save(f.ButtonItem43, "old.csv", "Valid", overwrite:="Yes"))
     End Sub
 End Class

@@ -51,8 +51,8 @@ Public Class StartTests
         Assert.False(s.firsttime)
         Assert.False(s.serverurl)
         Assert.Equal(version, s.currentdatabasever)
-        ' BackgroundWorker10 writes the list to Application.StartupPath & "emailcheckit.log" and reads it back.
-        Dim list As String = Application.StartupPath & "emailcheckit.log"
+        ' BackgroundWorker10 writes the list to emailcheckit.log in the program's folder and reads it back.
+        Dim list As String = Path.Combine(Application.StartupPath, "emailcheckit.log")
         Assert.Contains("known-list.test", File.ReadAllLines(list).Select(Function(l) l.Trim()))
         Assert.True(File.GetLastWriteTime(list) >= Process.GetCurrentProcess().StartTime)
 
@@ -73,6 +73,29 @@ Public Class StartTests
             Assert.Equal({"Valid|mx.known-list.test", "Invalid|Can't Retrieve"}, Ui.Read(Function() f.ListView1.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(3).Text & "|" & r.SubItems(4).Text).ToArray()))
         Finally
             s.retrynumber = old
+        End Try
+
+        ' A first run on a machine with no DNS server configured: the empty answer falls back to
+        ' 127.0.0.1 (its Substring(0, 7) threw once). Offline, the sequence stops before.
+        If Not Ui.Read(Function() f.CheckInetConnection("")) Then Return
+        Dim conf As String = Path.GetTempFileName()
+        Dim dns As FieldInfo = GetType(RalraNia.Form1).GetField("dnsaddr", Hidden)
+        Dim oldconf As String = Environment.GetEnvironmentVariable("RESOLV_CONF")
+        Dim loaded As New Threading.ManualResetEventSlim
+        Dim done As ComponentModel.RunWorkerCompletedEventHandler = Sub() loaded.Set()
+        AddHandler f.BackgroundWorker10.RunWorkerCompleted, done
+        Try
+            Environment.SetEnvironmentVariable("RESOLV_CONF", conf)
+            s.firsttime = True
+            Ui.Post(Sub() GetType(RalraNia.Form1).GetMethod("Timer1_Tick", Hidden).Invoke(f, {f, EventArgs.Empty}))
+            Assert.True(loaded.Wait(TimeSpan.FromMinutes(2)) AndAlso Ui.WaitFor(Function() Not Application.OpenForms.OfType(Of RalraNia.Form2).Any(Function(w) w.Visible)))
+            Assert.False(s.firsttime)
+            Assert.Equal("127.0.0.1", Ui.Read(Function() CStr(dns.GetValue(f))))
+            Assert.False(s.serverurl)
+        Finally
+            RemoveHandler f.BackgroundWorker10.RunWorkerCompleted, done
+            Environment.SetEnvironmentVariable("RESOLV_CONF", oldconf)
+            File.Delete(conf)
         End Try
     End Sub
 End Class

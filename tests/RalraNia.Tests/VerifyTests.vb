@@ -80,7 +80,7 @@ Public Class VerifyTests
     ' and checked as one address (issue 8, mend 3).
     <Fact>
     Public Sub VerifyDomainMarksEveryBatchByDnsAndByTheWebService()
-        Dim old As Object() = {s.dnsname, s.dnscheck, s.backthread, s.serverurl}
+        Dim old As Object() = {s.dnsname, s.dnscheck, s.backthread, s.serverurl, s.reverification}
         Try
             s.dnsname = "127.0.0.1"
             s.dnscheck = 1
@@ -103,11 +103,24 @@ Public Class VerifyTests
             Assert.Equal("Procedure is completed.", Ui.Answer())
             Assert.Equal("Valid|mx.second-mail.test|Verify Domain DarkGreen", Row(0))
             Assert.Equal("Invalid|Can't Retrieve|Verify Domain Red", Row(1))
+
+            ' With re-verification off (reverification True) a checked row is passed over; one after
+            ' a row already in the batch once left that row "Checking" and unchecked.
+            s.serverurl = False
+            s.reverification = True
+            Rows("anna@mail-ok.test", "carla@second-mail.test", "eve@mail-ok.test", "done@mail-ok.test", "fred@second-mail.test")
+            Ui.Run(Sub() f.ListView1.markvalid(3))
+            Start(f.ButtonItem22, "VerifyTests_domain")
+            Assert.Equal("Procedure is completed.", Ui.Answer())
+            Assert.Equal("Valid|mx1.mail-ok.test|Verify Domain DarkGreen", Row(2))
+            Assert.Equal("Valid||Verify Syntax DarkGreen", Row(3))
+            Assert.Equal("Valid|mx.second-mail.test|Verify Domain DarkGreen", Row(4))
         Finally
             s.dnsname = CStr(old(0))
             s.dnscheck = CInt(old(1))
             s.backthread = CStr(old(2))
             s.serverurl = CBool(old(3))
+            s.reverification = CBool(old(4))
         End Try
     End Sub
 
@@ -198,15 +211,13 @@ Public Class VerifyTests
         End Try
     End Sub
 
-    ' The data has no domain with two MX records of different preference, so the choice between
-    ' records is not tested here.
     <Fact>
     Public Sub GetmxrecordGivesTheMailServerOrNoneAndRetriesRetrynumberTimes()
         Dim old As Integer = s.retrynumber
         Try
             Assert.Equal("mx1.mail-ok.test", Ui.Read(Function() f.getmxrecord("mail-ok.test", "127.0.0.1")))
-            ' Of two records the one with the larger preference is kept.
-            Assert.Equal("mx2.two-mx.test", Ui.Read(Function() f.getmxrecord("two-mx.test", "127.0.0.1")))
+            ' Of two records the one with the smaller preference, the primary server, is kept.
+            Assert.Equal("mx1.two-mx.test", Ui.Read(Function() f.getmxrecord("two-mx.test", "127.0.0.1")))
             Assert.Equal("No Mail Server No Timeout", Ui.Read(Function() f.getmxrecord("no-mx.test", "127.0.0.1")))
             Assert.Equal("No Mail Server", Ui.Read(Function() f.getmxrecord("nowhere.test", "127.0.0.1")))
             s.retrynumber = 0
