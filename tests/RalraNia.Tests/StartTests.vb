@@ -87,6 +87,9 @@ Public Class StartTests
         Try
             Environment.SetEnvironmentVariable("RESOLV_CONF", conf)
             s.firsttime = True
+            ' As at a start, Form2 has not been shown: under Mono ShowDialog disables every open form, itself
+            ' too when the update check's Show left its handle, and a disabled form ignores Close.
+            Ui.Run(Sub() RalraNia.My.MyProject.Forms.Form2 = Nothing)
             Ui.Post(Sub() GetType(RalraNia.Form1).GetMethod("Timer1_Tick", Hidden).Invoke(f, {f, EventArgs.Empty}))
             Assert.True(loaded.Wait(TimeSpan.FromMinutes(2)) AndAlso Ui.WaitFor(Function() Not Application.OpenForms.OfType(Of RalraNia.Form2).Any(Function(w) w.Visible)))
             Assert.False(s.firsttime)
