@@ -109,10 +109,8 @@ Partial Public Class SortableListView
     End Sub
     Public Sub savevalidastext(ByVal filename As String, ByVal savevalid As Boolean, ByVal savebad As Boolean, ByVal savelooksvalid As Boolean, ByVal savetestunsuccessful As Boolean)
         Dim i As Integer
-        Dim isEmpty As Boolean = False
         Dim Sw As IO.StreamWriter
 
-        Dim m_head As Boolean = False
         'open or create file stream
         Sw = IO.File.CreateText(filename)
         For i = 0 To Me.Items.Count - 1
@@ -149,8 +147,6 @@ Partial Public Class SortableListView
         Dim i, j, k As Integer
         Dim Sw As IO.StreamWriter
         Dim cols, rows As Integer
-        Dim isEmpty As Boolean = False
-        Dim m_head As Boolean = False
         'open or create file stream
         Sw = IO.File.CreateText(filename)
         cols = 4
@@ -296,7 +292,6 @@ Partial Public Class SortableListView
     Public Sub savevalidasexcel(ByVal filename As String, ByVal savevalid As Boolean, ByVal savebad As Boolean, ByVal savelooksvalid As Boolean, ByVal savetestunsuccessful As Boolean)
         Dim i As Integer
         Dim Sw As IO.StreamWriter
-        Dim stringvalue As String = ""
 
         'open or create file stream
         Sw = IO.File.CreateText(filename)
@@ -304,27 +299,23 @@ Partial Public Class SortableListView
             If Me.Items(i).SubItems.Count > 3 Then
                 'if valid is checked
                 If savevalid AndAlso Items(i).SubItems(3).Text = "Valid" AndAlso Items(i).ForeColor = Color.DarkGreen Then
-                    stringvalue = Items(i).Text
-                    Sw.WriteLine(stringvalue)
+                    Sw.WriteLine(Items(i).Text)
                 End If
 
                 'if bad is checked
                 If savebad AndAlso Items(i).SubItems(3).Text = "Invalid" Then
-                    stringvalue = Items(i).Text
-                    Sw.WriteLine(stringvalue)
+                    Sw.WriteLine(Items(i).Text)
                 End If
 
                 'if looks valid is checked
                 If savelooksvalid Then
                     'only if looks same
                     If Items(i).ForeColor = Color.Blue Then
-                        stringvalue = Items(i).Text
-                        Sw.WriteLine(stringvalue)
+                        Sw.WriteLine(Items(i).Text)
                     End If
                 End If
             ElseIf savetestunsuccessful Then
-                stringvalue = Items(i).Text
-                Sw.WriteLine(stringvalue)
+                Sw.WriteLine(Items(i).Text)
             End If
         Next
 
@@ -383,8 +374,6 @@ Partial Public Class SortableListView
 
     End Sub
     Public Sub savevalidascsv(ByVal filename As String, ByVal savevalid As Boolean, ByVal savebad As Boolean, ByVal savelooksvalid As Boolean, ByVal savetestunsuccessful As Boolean)
-        Dim isEmpty As Boolean = False
-        Dim m_head As Boolean = False
         Dim Sw As IO.StreamWriter
         Dim stringvalue As String = ""
 
@@ -440,10 +429,7 @@ Partial Public Class SortableListView
     ByVal savebad As Boolean, ByVal savelooksvalid As Boolean, ByVal savetestunsuccessful As Boolean)
 
         Dim i As Integer
-        Dim st_textout As String = ""
-        Dim isEmpty As Boolean = False
 
-        Dim m_head As Boolean = False
         Dim Sw As IO.StreamWriter
 
         'open or create file stream
@@ -721,7 +707,6 @@ Partial Public Class SortableListView
     Public Sub deleteselected()
         'remove each item in the list if selected
         Dim number As Integer
-        Dim number1 As Integer = 0
         number = 0
         If Me.Items.Count > 0 Then
             ' The list is hidden while items are removed and redrawn once afterwards.
