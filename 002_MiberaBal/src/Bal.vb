@@ -2,7 +2,6 @@ Imports System.IO.Path
 Imports System.Security.Cryptography
 Imports System.Text.RegularExpressions
 Imports System.Text
-Imports System.Web.Mail
 Imports System.Net.Mail
 Imports System.Net
 Imports System.Management

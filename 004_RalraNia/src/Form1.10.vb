@@ -1,5 +1,4 @@
 Imports DevComponents.DotNetBar
-Imports DevComponents.DotNetBar.Keyboard
 Imports System.IO
 Imports System.Net
 Imports System.Management

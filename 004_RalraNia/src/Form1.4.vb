@@ -2,7 +2,6 @@ Imports DevComponents.DotNetBar
 Imports System.ComponentModel
 Imports Mibera.Fal
 Imports Mibera.Bal
-Imports Mibera.Facade
 
 Imports Microsoft.Office.Interop.Outlook
 Imports System.Data.SqlClient

@@ -8,10 +8,8 @@ Imports RalraNia.Setting
 Imports System.Net.Mail
 Imports RalraNia.AboutBox1
 Imports Bdev.Net.Dns
-Imports Bdev.Net.Dns.ResourceRecords
 Imports System.Data.OleDb
 Imports System.Data.Odbc
-Imports DevComponents.DotNetBar.Metro
 Imports System.ComponentModel
 Imports Microsoft.Win32
 

@@ -9,12 +9,10 @@ Imports RalraNia.SharedCode
 Imports System.Runtime.InteropServices
 Imports SortableListViewLib
 Imports DevComponents.DotNetBar
-Imports DevComponents.DotNetBar.TabStrip
 Imports DevComponents.DotNetBar.Controls
 Imports System.Management
 Imports Microsoft.Win32
 Imports System.Security.Cryptography.X509Certificates
-Imports DevComponents.Editors
 
 
 Partial Public Class Form1

@@ -1,4 +1,3 @@
-Imports RalraNia.BALUserMaster1
 Imports System
 Imports System.Collections
 Imports System.ComponentModel
@@ -11,7 +10,6 @@ Imports System.Data.SqlClient
 Imports System.Management
 Imports Microsoft.VisualBasic.DateAndTime
 Imports System.Deployment
-Imports RalraNia.BALUserMaster
 Imports System.Security.Cryptography
 Imports System.Deployment.Application
 Imports DevComponents.DotNetBar
