@@ -102,14 +102,13 @@ Partial Public Class Form1
         If testupdates = True Then
             Form2.Hide()
             Dim uptext As String = "Update Available, Latest Version: " & currentupdatestatus.progver.ToString & " Size of update: " & currentupdatestatus.updatesize.ToString
-            ' Style 4 is Yes/No, so the result is compared with Yes.
-            result = MsgBox(uptext, 4)
+            result = MsgBox(uptext, MsgBoxStyle.YesNo)
             If result = DialogResult.Yes Then
                 Form2.Show(Me)
                 Dim updatenow As Boolean = currentupdatestatus.updatenow()
                 If updatenow = True Then
                     Form2.Hide()
-                    result = MsgBox("Update Completed. Do you want to restart now", 4)
+                    result = MsgBox("Update Completed. Do you want to restart now", MsgBoxStyle.YesNo)
                     If result = DialogResult.Yes Then
                         Application.Restart()
                     End If
@@ -494,7 +493,7 @@ Partial Public Class Form1
         If checkupdateonload IsNot Nothing Then
             Form2.Hide()
             Dim uptext As String = "Update Available, Latest Version: " & checkupdateonload.progver.ToString & " Size of update: " & checkupdateonload.updatesize.ToString
-            result = MsgBox(uptext, 4)
+            result = MsgBox(uptext, MsgBoxStyle.YesNo)
             If result = DialogResult.Yes Then
                 BackgroundWorker12.RunWorkerAsync(checkupdateonload)
                 Form2.ShowDialog(Me)
@@ -519,7 +518,7 @@ Partial Public Class Form1
             MsgBox("An error has occured during the update, Manually update, by download new version from http://softwarehouse.example ")
         Else
             Dim result As DialogResult
-            result = MsgBox("Update Completed. Do you want to restart now", 4)
+            result = MsgBox("Update Completed. Do you want to restart now", MsgBoxStyle.YesNo)
             If result = DialogResult.Yes Then
                 Application.Restart()
             End If

@@ -316,7 +316,7 @@ Partial Public Class Form1
         ' The rules result is comma-separated. A first field of "Trust domain with email address
         ' rules" decides the result from the second field ("yes" in any case means valid) and
         ' skips the MX lookup and verification.
-        Dim mxrecord1array() As String = rulesresult.Split(CType(",", Char))
+        Dim mxrecord1array() As String = rulesresult.Split(","c)
 
         If mxrecord1array(0) = "Trust domain with email address rules" Then
             If LCase(mxrecord1array(1)) = "yes" Then
@@ -339,7 +339,7 @@ Partial Public Class Form1
 
             ' The syntax check has passed, so index 1 holds the part between the first and second
             ' "@".
-            Dim mailaddressarray() As String = mailaddress.Split(CType("@", Char))
+            Dim mailaddressarray() As String = mailaddress.Split("@"c)
 
             If domainlist.Contains(mailaddressarray(1)) Then
                 Dim domainnameindex As Integer = domainlist.IndexOf(mailaddressarray(1))
@@ -383,7 +383,7 @@ Partial Public Class Form1
 
 
         Else
-            Dim mailaddressarray() As String = mailaddress.Split(CType("@", Char))
+            Dim mailaddressarray() As String = mailaddress.Split("@"c)
 
             If domainlist.Contains(mailaddressarray(1)) Then
 
@@ -475,7 +475,7 @@ Partial Public Class Form1
             Dim mxrecord1, mxrecordc1 As String
             Dim reader As StreamReader
             ' If the verification request fails, the result still starts with "220".
-            mxrecord1 = CStr(220)
+            mxrecord1 = "220"
             mxrecordc1 = ""
 
             mxrecordc1 = e.Result

@@ -453,7 +453,7 @@ Partial Public Class Form1
         ' Sort runs on the UI thread. Afterwards the button text is always reset to "Start
         ' Verification", whatever it said before.
         ButtonItem14.Text = "Sorting, please wait"
-        ListView1.SortStyle = CType(3, SortableListViewLib.SortableListView.SortStyles)
+        ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.sortselectedcolumn2
         ListView1.Sort()
         ListView1.Refresh()
         ButtonItem14.Text = "Start Verification"
@@ -461,7 +461,7 @@ Partial Public Class Form1
 
     Private Sub ButtonItem27_Click(sender As Object, e As EventArgs) Handles ButtonItem27.Click
         ButtonItem14.Text = "Sorting, please wait"
-        ListView1.SortStyle = CType(4, SortableListViewLib.SortableListView.SortStyles)
+        ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.sortselectedcolumn3
         ListView1.Sort()
         ListView1.Refresh()
         ButtonItem14.Text = "Start Verification"
@@ -476,7 +476,7 @@ Partial Public Class Form1
             End If
         Else
             ButtonItem14.Text = "Sorting, please wait"
-            ListView1.SortStyle = CType(5, SortableListViewLib.SortableListView.SortStyles)
+            ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.sortselectedcolumn4
             ListView1.Sort()
             ListView1.Refresh()
             ButtonItem14.Text = "Start Verification"
@@ -525,13 +525,13 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ButtonItem24_Click(sender As Object, e As EventArgs) Handles ButtonItem24.Click
-        ListView1.SortStyle = CType(3, SortableListViewLib.SortableListView.SortStyles)
+        ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.sortselectedcolumn2
         ListView1.Sort()
         ListView1.Refresh()
     End Sub
 
     Private Sub ButtonItem25_Click(sender As Object, e As EventArgs) Handles ButtonItem25.Click
-        ListView1.SortStyle = CType(4, SortableListViewLib.SortableListView.SortStyles)
+        ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.sortselectedcolumn3
         ListView1.Sort()
     End Sub
 
@@ -544,7 +544,7 @@ Partial Public Class Form1
             End If
         Else
             ButtonItem14.Text = "Sorting, please wait"
-            ListView1.SortStyle = CType(5, SortableListViewLib.SortableListView.SortStyles)
+            ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.sortselectedcolumn4
             ListView1.Sort()
             ListView1.Refresh()
             ButtonItem14.Text = "Start Verification"

@@ -158,7 +158,7 @@ ErorrHandler:
                 cont = CType(contacts.Item(ctr), Outlook.ContactItem)
                 str = String.Empty
                 str = cont.Email1Address
-                If CBool(cont.FirstName = String.Empty) = False Then
+                If cont.FirstName <> String.Empty Then
                     str = str & ", " & cont.FirstName
                 Else
                     str = str & ", "
@@ -244,7 +244,7 @@ ErorrHandler:
 
 
         ' The ribbon labels are refreshed only when the new name is non-empty.
-        If CBool(My.Settings.mrf1 = String.Empty) = False Then
+        If My.Settings.mrf1 <> String.Empty Then
             ButtonItem8.Text = My.Settings.mrf1
             ButtonItem9.Text = My.Settings.mrf2
             ButtonItem10.Text = My.Settings.mrf3
@@ -324,7 +324,7 @@ ErorrHandler:
                 secdomainresult = ctrtrue
                 ' An MX lookup runs only when this setting equals ctrmailserverfalse. Otherwise a
                 ' well-formed address is counted with ctrtrue alone.
-                If CBool(My.Settings.mailservernotfound = ctrmailserverfalse) = True Then
+                If My.Settings.mailservernotfound = ctrmailserverfalse Then
                     Dim domainparts() As String = email.Split(Chr(64))
                     Dim idx As Integer
                     Dim found As Boolean
@@ -422,9 +422,9 @@ ErorrHandler:
         Label3.Text = "Unknown: "
         ' Each completion starts the next BackgroundWorker8 run itself, so only one address is
         ' checked at a time. Cancelling stops the chain simply by not restarting it.
-        If CBool(totallistcount < ListView1.Items.Count) = True Then
+        If totallistcount < ListView1.Items.Count Then
             If cancelflag <> True Then
-                If CBool(totallistcount2 < ListView1.Items.Count()) = True Then
+                If totallistcount2 < ListView1.Items.Count() Then
                     Me.BackgroundWorker8.RunWorkerAsync(ListView1.Items(totallistcount2).Text)
                 End If
             Else
@@ -488,7 +488,7 @@ ErorrHandler:
         Try
             Dim filenamegiven As String = ButtonItem8.Text
             ' An empty label marks an unused recent-file slot, and clicking it does nothing.
-            If CBool(filenamegiven = String.Empty) = False Then
+            If filenamegiven <> String.Empty Then
                 openmrffile(filenamegiven)
 
             End If
@@ -526,7 +526,7 @@ ErorrHandler:
     Private Sub ButtonItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem9.Click
         Try
             Dim filename As String = ButtonItem9.Text
-            If CBool(filename = String.Empty) = False Then
+            If filename <> String.Empty Then
                 newdeleteall()
                 ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
                 ListView1.Sort()
@@ -556,7 +556,7 @@ ErorrHandler:
     Private Sub ButtonItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem10.Click
         Try
             Dim filename As String = ButtonItem10.Text
-            If CBool(filename = String.Empty) = False Then
+            If filename <> String.Empty Then
                 newdeleteall()
                 ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
                 ListView1.Sort()
@@ -614,7 +614,7 @@ ErorrHandler:
     Private Sub ButtonItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem11.Click
         Try
             Dim filename As String = ButtonItem11.Text
-            If CBool(filename = String.Empty) = False Then
+            If filename <> String.Empty Then
                 openmrffile(filename)
 
             End If
@@ -629,7 +629,7 @@ ErorrHandler:
     Private Sub ButtonItem48_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem48.Click
         Try
             Dim filename As String = ButtonItem48.Text
-            If CBool(filename = String.Empty) = False Then
+            If filename <> String.Empty Then
                 openmrffile(filename)
             End If
 

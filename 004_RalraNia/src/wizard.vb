@@ -32,7 +32,7 @@ Public Class wizard
                     Dim res As DialogResult = OpenFileDialog1.ShowDialog
 
                     If OpenFileDialog1.FileName <> "" Then
-                        Form1.ListView1.SortStyle = 0
+                        Form1.ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
                         Form1.ListView1.Sort()
 
                         Form1.openfromtextfile(OpenFileDialog1.FileName)
@@ -57,7 +57,7 @@ Public Class wizard
                     If OpenFileDialog1.FileName <> "" Then
 
                         GroupBox2.Visible = True
-                        Form1.ListView1.SortStyle = 0
+                        Form1.ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
                         Form1.ListView1.Sort()
 
                         ' The list is hidden while rows are added and shown again afterwards. The
@@ -78,7 +78,7 @@ Public Class wizard
                     Dim res As DialogResult = OpenFileDialog1.ShowDialog
 
                     If OpenFileDialog1.FileName <> "" Then
-                        Form1.ListView1.SortStyle = 0
+                        Form1.ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
                         Form1.ListView1.Sort()
 
                         Form1.ListView1.Hide()
@@ -97,7 +97,7 @@ Public Class wizard
                     Dim res As DialogResult = OpenFileDialog1.ShowDialog
 
                     If OpenFileDialog1.FileName <> "" Then
-                        Form1.ListView1.SortStyle = 0
+                        Form1.ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
                         Form1.ListView1.Sort()
 
                         Form1.ListView1.Hide()
