@@ -98,15 +98,13 @@ Partial Public Class Form1
         Dim result As DialogResult
         Dim currentupdatestatus As New updateclass.update
         Form2.Show(Me)
-        Dim testupdates As Boolean = currentupdatestatus.checkforupdate()
-        If testupdates = True Then
+        If currentupdatestatus.checkforupdate() = True Then
             Form2.Hide()
             Dim uptext As String = "Update Available, Latest Version: " & currentupdatestatus.progver.ToString & " Size of update: " & currentupdatestatus.updatesize.ToString
             result = MsgBox(uptext, MsgBoxStyle.YesNo)
             If result = DialogResult.Yes Then
                 Form2.Show(Me)
-                Dim updatenow As Boolean = currentupdatestatus.updatenow()
-                If updatenow = True Then
+                If currentupdatestatus.updatenow() = True Then
                     Form2.Hide()
                     result = MsgBox("Update Completed. Do you want to restart now", MsgBoxStyle.YesNo)
                     If result = DialogResult.Yes Then
@@ -286,10 +284,8 @@ Partial Public Class Form1
             ' A deep verification's mail server holds a comma itself ("response,host"): the values
             ' between the status and the check type are that one column again.
             If Words.Length > 3 Then Words = {Words(0), String.Join(",", Words, 1, Words.Length - 2), Words(Words.Length - 1)}
-            Dim temped As String
             For Each Word As String In Words
-                temped = Word
-                ListView1.Items(listnum - 1).SubItems.Add(temped)
+                ListView1.Items(listnum - 1).SubItems.Add(Word)
             Next
         End If
         ' The run ends when the last line index is processed. The lines are then released and the
@@ -477,8 +473,7 @@ Partial Public Class Form1
 
     Private Sub BackgroundWorker11_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker11.DoWork
         Dim checkupdateonload As New updateclass.update
-        Dim updatestatus = checkupdateonload.checkforupdate()
-        If updatestatus = True Then
+        If checkupdateonload.checkforupdate() = True Then
             ' The checked object, with the update's version and size; when there is no update,
             ' Result stays Nothing, and the completion handler takes its "latest version" branch.
             e.Result = checkupdateonload

@@ -24,10 +24,8 @@ Partial Public Class Form1
     Private Sub BackgroundWorker7_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker7.RunWorkerCompleted
         ' The result string is split on "|". Its first three characters pick the outcome, and the
         ' second field is passed to the list view as detail for valid and unsuccessful rows.
-        Dim v As String = e.Result.ToString
-
         Dim acvresult() As String
-        acvresult = v.Split("|")
+        acvresult = e.Result.ToString.Split("|")
 
         ' When donotcheck is set, a row whose sixth subitem holds the full type name of
         ' WebBrowser1 is passed over without being counted or added to the report.
@@ -398,8 +396,7 @@ next1:
 
     Private Sub ExtractEmailIdsFromWebToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtractEmailIdsFromWebToolStripMenuItem.Click
 
-        Dim addressExtractor As MsgBoxResult
-        addressExtractor = MsgBox("I sell an address extractor program at www.mailtools.example/randomaddresssoftware.html. It can be used to extract addresses from news sites, search engines, online-directories, digital libraries etc. You can preview the program at http://www.mailtools.example/preview.html", MsgBoxStyle.OkOnly)
+        MsgBox("I sell an address extractor program at www.mailtools.example/randomaddresssoftware.html. It can be used to extract addresses from news sites, search engines, online-directories, digital libraries etc. You can preview the program at http://www.mailtools.example/preview.html", MsgBoxStyle.OkOnly)
 
         System.Diagnostics.Process.Start("http://www.mailtools.example/randomaddresssoftware.html")
     End Sub

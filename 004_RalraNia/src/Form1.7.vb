@@ -74,8 +74,6 @@ Partial Public Class Form1
 7752:
     End Sub
     Public Sub savecsv()
-        Dim validemailaddress As String
-        validemailaddress = ""
         If ListView1.Items.Count > 0 Then
             SaveFileDialog1.Title = CULTURE_SAVE_VALID_EMAIL_AS_CSV_FILE
             SaveFileDialog1.FileName = ""
@@ -191,8 +189,7 @@ Partial Public Class Form1
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = CULTURE_TEXT_FILE_Txt_TXT_ALL_FILES_1
 
-        Dim test As DialogResult
-        test = OpenFileDialog1.ShowDialog()
+        OpenFileDialog1.ShowDialog()
 
         If OpenFileDialog1.FileName <> "" Then
             ' Sorting is switched off and applied before rows are added from the file.
@@ -209,8 +206,7 @@ Partial Public Class Form1
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = CULTURE_CSV_FILE_Csv_CSV_ALL_FILES_1
 
-        Dim test As DialogResult
-        test = OpenFileDialog1.ShowDialog()
+        OpenFileDialog1.ShowDialog()
 
         If OpenFileDialog1.FileName <> "" Then
             ListView1.SortStyle = SortableListView.SortStyles.SortDefault
@@ -226,8 +222,7 @@ Partial Public Class Form1
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Filter = CULTURE_EXCEL_FILE_Xls_XLS_ALL_FILES_1
 
-        Dim test As DialogResult
-        test = OpenFileDialog1.ShowDialog()
+        OpenFileDialog1.ShowDialog()
 
         If OpenFileDialog1.FileName <> "" Then
             ListView1.SortStyle = SortableListView.SortStyles.SortDefault

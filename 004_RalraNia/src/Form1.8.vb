@@ -203,7 +203,6 @@ Partial Public Class Form1
     Function getmxrecord(ByVal domain As String, ByVal pdnsaddress As String) As String
         Dim finalmx As String
         Dim priority As Integer
-        Dim isfound As Boolean = False
         priority = 0
         finalmx = "No Mail Server"
         ' Retries up to retrynumber times and stops at the first usable name; with retrynumber
@@ -332,12 +331,11 @@ Partial Public Class Form1
 
         If result <> "" Then
             result = result.Substring(1)
-            For Each tempbuddy As String In Split(result, ",")
-                result = tempbuddy
+            For Each rowindex As String In Split(result, ",")
                 ' Indexes arrive in ascending order and each removal shifts later rows up by one,
                 ' so the count already removed is subtracted; ",2,5" removes row 2, then row 4,
                 ' which by then holds the old row 5.
-                ListView1.Items.RemoveAt(Val(result) - existingitem)
+                ListView1.Items.RemoveAt(Val(rowindex) - existingitem)
 
                 existingitem = existingitem + 1
             Next
@@ -351,7 +349,6 @@ Partial Public Class Form1
     Private Sub BackgroundWorker3_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
         Dim bgWorker3 As BackgroundWorker = _
             CType(sender, BackgroundWorker)
-        Dim temphost As String = String.Empty
         Dim tempmx As String = CStr(e.Argument)
 
         If bgWorker3.CancellationPending Then
@@ -499,14 +496,13 @@ Partial Public Class Form1
     End Sub
     Public Sub addtolistfrombackground(ByVal message As String)
 
-        Dim linedes As String = message
         Dim drowArr() As String
         Dim email As String
         Dim name As String
         Dim keyword As String
 
         Dim delim() As Char = {","c}
-        drowArr = linedes.Split(delim)
+        drowArr = message.Split(delim)
 
         ' Element 0 is the address, element 1 the name and element 2 the domain; a comma inside
         ' the name shifts these fields.

@@ -29,7 +29,7 @@ Public Class wizard
                     ' default "OpenFileDialog1" or a previous selection would be imported again.
                     OpenFileDialog1.FileName = ""
                     OpenFileDialog1.Filter = "Text File (.txt)| *.txt"
-                    Dim res As DialogResult = OpenFileDialog1.ShowDialog
+                    OpenFileDialog1.ShowDialog()
 
                     If OpenFileDialog1.FileName <> "" Then
                         Form1.ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
@@ -52,7 +52,7 @@ Public Class wizard
 
                     OpenFileDialog1.FileName = ""
                     OpenFileDialog1.Filter = "Any Text File (*.*)| *.*"
-                    Dim res As DialogResult = OpenFileDialog1.ShowDialog
+                    OpenFileDialog1.ShowDialog()
 
                     If OpenFileDialog1.FileName <> "" Then
 
@@ -75,7 +75,7 @@ Public Class wizard
                 Case "CSV File"
                     OpenFileDialog1.FileName = ""
                     OpenFileDialog1.Filter = "Comma Separated Values (.csv)| *.csv"
-                    Dim res As DialogResult = OpenFileDialog1.ShowDialog
+                    OpenFileDialog1.ShowDialog()
 
                     If OpenFileDialog1.FileName <> "" Then
                         Form1.ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
@@ -94,7 +94,7 @@ Public Class wizard
 
                     OpenFileDialog1.FileName = ""
                     OpenFileDialog1.Filter = "Excel Files (.xls)| *.xls"
-                    Dim res As DialogResult = OpenFileDialog1.ShowDialog
+                    OpenFileDialog1.ShowDialog()
 
                     If OpenFileDialog1.FileName <> "" Then
                         Form1.ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
@@ -167,7 +167,6 @@ Public Class wizard
                         End If
 
                     Case "CSV File"
-                        Dim email As String = ""
                         If (Form1.ListView1.Items.Count > 0) Then
 
                             SaveFileDialog1.Title = "Select file to export to..."
