@@ -43,9 +43,9 @@ Public Class Bal
         Dim matches As MatchCollection = Regex.Matches(source, "([a-zA-Z0-9_\-\.]+)@([a-zA-Z0-9_\-\.]+)\.([a-zA-Z]{2,5})")
 
         '// Create new array to hold all of the found email addresses
-        Dim EmailCount As String() = New String(matches.Count - 1) {}
+        Dim foundEmails As String() = New String(matches.Count - 1) {}
 
-        For i = 0 To EmailCount.Length - 1
+        For i = 0 To foundEmails.Length - 1
             If (strEmails.Length > 0) Then
                 strEmails &= ", "
             End If

@@ -79,18 +79,18 @@ Public Class Fal
 
         Dim Hdr As Boolean = False
         Dim Imex As Integer = 1
-        Dim FullPath As String
+        Dim connectionString As String
 
         ' HDR=No makes Jet name the columns F1, F2 and so on, which the query depends on. IMEX=1
         ' reads mixed-type columns as text.
-        FullPath = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source='" & filename & _
+        connectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source='" & filename & _
               "';Extended Properties='Excel 8.0;HDR=" & IIf(Hdr, "Yes", "No") & _
               ";IMEX=" & Imex & "'"
 
         Dim FileSelectQuery As String = "SELECT [F1] FROM [Sheet1$]"
         Dim FileTable As DataTable
         FileTable = New DataTable
-        Using XLConnection As New OleDbConnection(FullPath)
+        Using XLConnection As New OleDbConnection(connectionString)
             Dim dataadapter As New OleDbDataAdapter(FileSelectQuery, XLConnection)
             dataadapter.Fill(FileTable)
         End Using
@@ -152,37 +152,37 @@ Public Class Fal
         'for every rule:
         For i = 0 To conditionarray.Count - 1
             'check if email valid:
-            Dim dizi As Object = conditionarray(i)
+            Dim condition As Object = conditionarray(i)
             ' Condition names must match exactly. A rule with any other name is skipped.
-            If dizi = "Contains" Then
+            If condition = "Contains" Then
                 ' Contains is case-sensitive here, unlike the equality rules, which lowercase both
                 ' sides.
                 If emailadress.Contains(valuearray.Item(i)) = True Then
                     returnstr = markarray(i)
                     Return "checked," & returnstr
                 End If
-            ElseIf dizi = "Does Not contain" Then
+            ElseIf condition = "Does Not contain" Then
                 If emailadress.Contains(valuearray.Item(i)) = False Then
                     returnstr = markarray(i)
                     Return "checked," & returnstr
                 End If
-            ElseIf dizi = "Is equal to" Then
+            ElseIf condition = "Is equal to" Then
                 If LCase(emailadress) = LCase(valuearray.Item(i)) Then
                     returnstr = markarray(i)
                     Return "checked," & returnstr
                 End If
-            ElseIf dizi = "Is not equal to" Then
+            ElseIf condition = "Is not equal to" Then
                 If LCase(emailadress) <> LCase(valuearray.Item(i)) Then
                     returnstr = markarray(i)
                     Return "checked," & returnstr
                 End If
-            ElseIf dizi = "Starts with" Then
+            ElseIf condition = "Starts with" Then
                 parts = emailadress.Split("@"c)
                 If LCase(parts(0)).StartsWith(valuearray.Item(i)) Then
                     returnstr = markarray(i)
                     Return "checked," & returnstr
                 End If
-            ElseIf dizi = "Ends with" Then
+            ElseIf condition = "Ends with" Then
                 parts2 = emailadress.Split("@"c)
                 ' This takes the text after the last "@"; an address without "@" is taken whole.
                 If LCase(parts2(parts2.Length - 1)).EndsWith(valuearray.Item(i)) Then

@@ -337,23 +337,23 @@ Partial Public Class Form1
         disableall()
         Me.BackgroundWorker9.RunWorkerAsync()
     End Sub
-    Delegate Sub resetlist(ByVal bnn As Integer)
+    Delegate Sub resetlist(ByVal rowindex As Integer)
     Private Sub BackgroundWorker9_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker9.DoWork
         Dim backgwork As System.ComponentModel.BackgroundWorker
         backgwork = CType(sender, System.ComponentModel.BackgroundWorker)
-        Dim bnn As Integer
+        Dim rowindex As Integer
         ' Each row is reset through Invoke because the ListView belongs to the UI thread. The
         ' cancel flag is checked only after the row is done.
-        For bnn = 0 To resetcount
-            Me.Invoke(New resetlist(AddressOf subresetlist), bnn)
+        For rowindex = 0 To resetcount
+            Me.Invoke(New resetlist(AddressOf subresetlist), rowindex)
             If cancelflag = True Then
                 e.Result = "cancel"
                 Exit Sub
             End If
             ' The guard avoids dividing by zero when there is a single row. For example, with
-            ' resetcount 4, bnn 1 reports 25.
+            ' resetcount 4, rowindex 1 reports 25.
             If resetcount > 0 Then
-                backgwork.ReportProgress(100 * bnn / resetcount)
+                backgwork.ReportProgress(100 * rowindex / resetcount)
             Else
                 backgwork.ReportProgress(100)
             End If
@@ -381,17 +381,17 @@ Partial Public Class Form1
     ''' Sub-items are removed from index 5 down to 3 so earlier removals do not shift later ones.
     ''' Only the address, domain and name columns are kept.
     ''' </summary>
-    Public Sub subresetlist(ByVal bnn As Integer)
-        If Me.ListView1.Items(bnn).SubItems.Count() > 5 Then
-            Me.ListView1.Items(bnn).SubItems.RemoveAt(5)
+    Public Sub subresetlist(ByVal rowindex As Integer)
+        If Me.ListView1.Items(rowindex).SubItems.Count() > 5 Then
+            Me.ListView1.Items(rowindex).SubItems.RemoveAt(5)
 
         End If
-        If Me.ListView1.Items(bnn).SubItems.Count() > 4 Then
-            Me.ListView1.Items(bnn).SubItems.RemoveAt(4)
+        If Me.ListView1.Items(rowindex).SubItems.Count() > 4 Then
+            Me.ListView1.Items(rowindex).SubItems.RemoveAt(4)
 
         End If
-        If Me.ListView1.Items(bnn).SubItems.Count() > 3 Then
-            Me.ListView1.Items(bnn).SubItems.RemoveAt(3)
+        If Me.ListView1.Items(rowindex).SubItems.Count() > 3 Then
+            Me.ListView1.Items(rowindex).SubItems.RemoveAt(3)
 
         End If
 

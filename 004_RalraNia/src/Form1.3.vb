@@ -164,20 +164,20 @@ Partial Public Class Form1
     End Sub
 
     Public Sub threadopenfile()
-        Dim alllines1 As String
-        alllines1 = alllines(openlinenum)
+        Dim currentline As String
+        currentline = alllines(openlinenum)
 
         ' Empty lines become "Null" so every row still gets text and two subitems.
-        If alllines1 = String.Empty Then
-            alllines1 = "Null"
+        If currentline = String.Empty Then
+            currentline = "Null"
         End If
 
-        ListView1.Items.Add(alllines1.ToLower)
+        ListView1.Items.Add(currentline.ToLower)
 
-        If alllines1.Contains("@") Then
+        If currentline.Contains("@") Then
 
-            probabledomainname = alllines1.Substring(InStr(alllines1, "@"))
-            probablenames = alllines1.Substring(0, InStr(alllines1, "@") - 1)
+            probabledomainname = currentline.Substring(InStr(currentline, "@"))
+            probablenames = currentline.Substring(0, InStr(currentline, "@") - 1)
         Else
             probabledomainname = "Null"
             probablenames = "User"
@@ -316,10 +316,10 @@ Partial Public Class Form1
         ' The rules result is comma-separated. A first field of "Trust domain with email address
         ' rules" decides the result from the second field ("yes" in any case means valid) and
         ' skips the MX lookup and verification.
-        Dim mxrecord1array() As String = rulesresult.Split(","c)
+        Dim rulefields() As String = rulesresult.Split(","c)
 
-        If mxrecord1array(0) = "Trust domain with email address rules" Then
-            If LCase(mxrecord1array(1)) = "yes" Then
+        If rulefields(0) = "Trust domain with email address rules" Then
+            If LCase(rulefields(1)) = "yes" Then
 
                 e.Result = "Secure and valid"
                 Exit Sub
@@ -355,8 +355,8 @@ Partial Public Class Form1
 
             ElseIf knowndomainlist.Contains(mailaddressarray(1)) Then
 
-                Dim domainname1 As Integer = knowndomainlist.IndexOf(mailaddressarray(1))
-                e.Result = knownmxname.Item(domainname1)
+                Dim knowndomainindex As Integer = knowndomainlist.IndexOf(mailaddressarray(1))
+                e.Result = knownmxname.Item(knowndomainindex)
             Else
                 domainname = getmxrecord(mailaddressarray(1), dnsaddr)
 
@@ -398,8 +398,8 @@ Partial Public Class Form1
 
             ElseIf knowndomainlist.Contains(mailaddressarray(1)) Then
 
-                Dim domainname1 As Integer = knowndomainlist.IndexOf(mailaddressarray(1))
-                e.Result = knownmxname.Item(domainname1)
+                Dim knowndomainindex As Integer = knowndomainlist.IndexOf(mailaddressarray(1))
+                e.Result = knownmxname.Item(knowndomainindex)
             Else
 
                 Dim request As HttpWebRequest
@@ -472,26 +472,26 @@ Partial Public Class Form1
 
 
             Dim response As HttpWebResponse = Nothing
-            Dim mxrecord1, mxrecordc1 As String
+            Dim verifyresult, mxhost As String
             Dim reader As StreamReader
             ' If the verification request fails, the result still starts with "220".
-            mxrecord1 = "220"
-            mxrecordc1 = ""
+            verifyresult = "220"
+            mxhost = ""
 
-            mxrecordc1 = e.Result
+            mxhost = e.Result
 
             Try
 
                 Dim request1 As HttpWebRequest
                 ' The MX host found above is passed to the verification service as the dnsserver
                 ' parameter.
-                request1 = DirectCast(WebRequest.Create(globalcheckurl & mailaddress & "&dnsserver=" & mxrecordc1), HttpWebRequest)
+                request1 = DirectCast(WebRequest.Create(globalcheckurl & mailaddress & "&dnsserver=" & mxhost), HttpWebRequest)
                 request1.Timeout = My.Settings.timeout * 1000
 
 
                 response = DirectCast(request1.GetResponse(), HttpWebResponse)
                 reader = New StreamReader(response.GetResponseStream())
-                mxrecord1 = reader.ReadToEnd()
+                verifyresult = reader.ReadToEnd()
 
             Catch
                 If response IsNot Nothing Then
@@ -508,7 +508,7 @@ Partial Public Class Form1
 
             ' The result is the verification response, a comma, then the MX host. For example, a
             ' failed request for a domain whose host is mx.example.com gives "220,mx.example.com".
-            e.Result = mxrecord1 & "," & mxrecordc1
+            e.Result = verifyresult & "," & mxhost
 
         End If
 

@@ -24,8 +24,8 @@ Partial Public Class Form1
     Private Sub BackgroundWorker7_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker7.RunWorkerCompleted
         ' The result string is split on "|". Its first three characters pick the outcome, and the
         ' second field is passed to the list view as detail for valid and unsuccessful rows.
-        Dim acvresult() As String
-        acvresult = e.Result.ToString.Split("|")
+        Dim resultfields() As String
+        resultfields = e.Result.ToString.Split("|")
 
         ' When donotcheck is set, a row whose sixth subitem holds the full type name of
         ' WebBrowser1 is passed over without being counted or added to the report.
@@ -46,14 +46,14 @@ Partial Public Class Form1
                     ' The mailservernotfound setting says whether an unsuccessful test is marked
                     ' Valid (addtestunsuccessful) or Invalid (addtestunsuccessful1).
                     If My.Settings.mailservernotfound = "Valid" Then
-                        ListView1.addtestunsuccessful(totallistcount, acvresult(1))
+                        ListView1.addtestunsuccessful(totallistcount, resultfields(1))
                     Else
-                        ListView1.addtestunsuccessful1(totallistcount, acvresult(1))
+                        ListView1.addtestunsuccessful1(totallistcount, resultfields(1))
                     End If
 
                 Else
                     totalvalidaddress = totalvalidaddress + 1
-                    ListView1.addvalidmxemail(totallistcount, acvresult(1))
+                    ListView1.addvalidmxemail(totallistcount, resultfields(1))
                 End If
 
                 Dim str As String = e.Result
@@ -74,14 +74,14 @@ Partial Public Class Form1
             ElseIf e.Result.ToString.Substring(0, 3) = "FAL" Then
                 totaltestunsuccessful = totaltestunsuccessful + 1
                 If My.Settings.mailservernotfound = "Valid" Then
-                    ListView1.addtestunsuccessful(totallistcount, acvresult(1))
+                    ListView1.addtestunsuccessful(totallistcount, resultfields(1))
                 Else
-                    ListView1.addtestunsuccessful1(totallistcount, acvresult(1))
+                    ListView1.addtestunsuccessful1(totallistcount, resultfields(1))
                 End If
 
             Else
                 totalvalidaddress = totalvalidaddress + 1
-                ListView1.addvalidmxemail(totallistcount, acvresult(1))
+                ListView1.addvalidmxemail(totallistcount, resultfields(1))
             End If
 
             Dim str As String = e.Result

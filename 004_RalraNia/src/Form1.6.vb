@@ -91,11 +91,11 @@ Partial Public Class Form1
                 totallistcount1 = 0
                 totallistcount2 = 0
 
-                Dim results As String
+                Dim firstaddress As String
                 ''''DELETE TEXT IN THE WEBBROWSER
                 WebBrowser1.DocumentText = String.Empty
 
-                results = ListView1.Items(0).Text
+                firstaddress = ListView1.Items(0).Text
                 disableall()
                 fal.createrulesarray(Application.StartupPath)
 
@@ -143,7 +143,7 @@ Partial Public Class Form1
                 ' The first batch is queued before the worker starts, and the worker gets the
                 ' first address as its argument. Count > 0 above guarantees that row 0 exists.
                 markthread(0)
-                BackgroundWorker7.RunWorkerAsync(results)
+                BackgroundWorker7.RunWorkerAsync(firstaddress)
 
             End If
         Else
@@ -212,12 +212,12 @@ Partial Public Class Form1
                     totallistcount1 = 0
                     totallistcount2 = 0
 
-                    Dim results As String
+                    Dim firstaddress As String
                     ''''DELETE TEXT IN THE WEBBROWSER
                     WebBrowser1.DocumentText = String.Empty
 
                     ' Count > 0 above guarantees that row 0 exists.
-                    results = ListView1.Items(0).Text
+                    firstaddress = ListView1.Items(0).Text
                     disableall()
                     fal.createrulesarray(Application.StartupPath)
 
@@ -255,7 +255,7 @@ Partial Public Class Form1
                     checksave()
 
                     markthread(0)
-                    BackgroundWorker7.RunWorkerAsync(results)
+                    BackgroundWorker7.RunWorkerAsync(firstaddress)
 
                 End If
             Else

@@ -58,7 +58,7 @@ Partial Public Class Form1
                         ' a cancel there keeps it.
                     Else
                         ' Declining the overwrite skips the save entirely.
-                        GoTo 7752
+                        GoTo SkipSave
                     End If
                 End If
                 SaveOption.ShowDialog(Me)
@@ -71,7 +71,7 @@ Partial Public Class Form1
                 End If
             End If
         End If
-7752:
+SkipSave:
     End Sub
     Public Sub savecsv()
         If ListView1.Items.Count > 0 Then
@@ -87,7 +87,7 @@ Partial Public Class Form1
                     If test = MsgBoxResult.Yes Then
                         ' Deleted only when the options dialog goes on to save.
                     Else
-                        GoTo 7753
+                        GoTo SkipSave
                     End If
                 End If
                 SaveOption.ShowDialog(Me)
@@ -98,7 +98,7 @@ Partial Public Class Form1
                 End If
             End If
         End If
-7753:
+SkipSave:
     End Sub
     Public Sub saveexcel()
         If ListView1.Items.Count > 0 Then
@@ -114,7 +114,7 @@ Partial Public Class Form1
                     If test = MsgBoxResult.Yes Then
                         ' Deleted only when the options dialog goes on to save.
                     Else
-                        GoTo 8462
+                        GoTo SkipSave
                     End If
                 End If
                 SaveOption.ShowDialog(Me)
@@ -126,7 +126,7 @@ Partial Public Class Form1
                 End If
             End If
         End If
-8462:
+SkipSave:
     End Sub
     Public Sub savertf()
         If ListView1.Items.Count > 0 Then
@@ -142,7 +142,7 @@ Partial Public Class Form1
                     If test = MsgBoxResult.Yes Then
                         ' Deleted only when the options dialog goes on to save.
                     Else
-                        GoTo 8463
+                        GoTo SkipSave
                     End If
                 End If
                 SaveOption.ShowDialog(Me)
@@ -154,7 +154,7 @@ Partial Public Class Form1
                 End If
             End If
         End If
-8463:
+SkipSave:
     End Sub
     Public Sub savehtml()
         If ListView1.Items.Count > 0 Then
@@ -169,7 +169,7 @@ Partial Public Class Form1
                     If test = MsgBoxResult.Yes Then
                         ' Deleted only when the options dialog goes on to save.
                     Else
-                        GoTo 8466
+                        GoTo SkipSave
                     End If
                 End If
                 SaveOption.ShowDialog(Me)
@@ -181,7 +181,7 @@ Partial Public Class Form1
                 End If
             End If
         End If
-8466:
+SkipSave:
     End Sub
     Public Sub importtext()
         ' Resetting the name makes a cancelled dialog leave FileName empty, which is what the
@@ -239,7 +239,7 @@ Partial Public Class Form1
     Public Sub importexcel(ByVal filename As String)
         Dim strtempemail As String
         Dim tempdatarow As DataRow
-        On Error GoTo 7862
+        On Error GoTo ErrorHandler
         cancelflag = False
         ' Controls are disabled before the worker starts. On an error here, the handler below
         ' re-enables them.
@@ -260,7 +260,7 @@ Partial Public Class Form1
         dt.Clear()
         dt = Nothing
         Exit Sub
-7862:
+ErrorHandler:
         enableall()
         ButtonItem14.Text = CULTURE_VALIDATE_MAIL
 
@@ -321,7 +321,7 @@ Partial Public Class Form1
                             Dim objhttprequest As HttpWebRequest
                             Dim objhttpresponse As HttpWebResponse
                             Dim stremailserver As String
-                            Dim objstramreader As StreamReader
+                            Dim objstreamreader As StreamReader
 
                             objhttpresponse = Nothing
                             strresult = CULTURE_BLANK
@@ -340,8 +340,8 @@ Partial Public Class Form1
                                 'get response from request.getresponse
                                 objhttpresponse = objhttprequest.GetResponse
 
-                                objstramreader = New StreamReader(objhttpresponse.GetResponseStream)
-                                strresult = objstramreader.ReadToEnd()
+                                objstreamreader = New StreamReader(objhttpresponse.GetResponseStream)
+                                strresult = objstreamreader.ReadToEnd()
                             Catch limiterror As Exception
                                 ' The response is closed here on failure and closed again in
                                 ' Finally.

@@ -81,7 +81,7 @@ Partial Public Class Form1
             ' and is recorded.
             If cancelflag = False Then
                 Dim loop2 As Integer
-                Dim tsproxy As String = String.Empty
+                Dim batchtext As String = String.Empty
                 ' A full batch of backthread rows goes out when at least that many remain; with
                 ' backthread 5, 100 rows and totallistcount1 at 97, only rows 97 to 99 go out.
                 If (ListView1.Items.Count - totallistcount1) > My.Settings.backthread - 1 Then
@@ -118,10 +118,10 @@ Partial Public Class Form1
 
                         End If
                         ' The batch goes to the worker as one comma-joined string of row texts.
-                        If tsproxy = String.Empty Then
-                            tsproxy = ListView1.Items(loop2).Text
+                        If batchtext = String.Empty Then
+                            batchtext = ListView1.Items(loop2).Text
                         Else
-                            tsproxy += "," + ListView1.Items(loop2).Text
+                            batchtext += "," + ListView1.Items(loop2).Text
                         End If
 
                         ' Rows with fewer than four cells throw on SubItems(3), so the status cell
@@ -163,10 +163,10 @@ Partial Public Class Form1
                             End If
 
                         End If
-                        If tsproxy = String.Empty Then
-                            tsproxy = ListView1.Items(loop2).Text
+                        If batchtext = String.Empty Then
+                            batchtext = ListView1.Items(loop2).Text
                         Else
-                            tsproxy += "," + ListView1.Items(loop2).Text
+                            batchtext += "," + ListView1.Items(loop2).Text
                         End If
 
                         Try
@@ -181,7 +181,7 @@ Partial Public Class Form1
 
                 End If
 
-                BackgroundWorker1.RunWorkerAsync(tsproxy)
+                BackgroundWorker1.RunWorkerAsync(batchtext)
             Else
 
                 savevalues()
@@ -290,32 +290,32 @@ Partial Public Class Form1
         If bgWorker2.CancellationPending Then
             e.Cancel = True
         End If
-        Dim proxylist As ArrayList = New ArrayList
-        proxylist = e.Argument
+        Dim itemtexts As ArrayList = New ArrayList
+        itemtexts = e.Argument
         Dim removelist As String = ""
 
         Dim alreadyadded As New ArrayList
 
-        For loop1 = 0 To proxylist.Count - 1
+        For loop1 = 0 To itemtexts.Count - 1
             ' Setting loop1 to the last index ends the scan after this pass instead of stopping at
             ' once.
             If cancelflag = True Then
-                loop1 = proxylist.Count - 1
+                loop1 = itemtexts.Count - 1
             End If
             ' The first occurrence stays; each later duplicate appends ",index", so the string
             ' starts with a comma that the completion handler strips.
-            If alreadyadded.Contains(proxylist(loop1)) Then
+            If alreadyadded.Contains(itemtexts(loop1)) Then
                 removelist += "," + CStr(loop1)
             Else
-                alreadyadded.Add(proxylist(loop1))
+                alreadyadded.Add(itemtexts(loop1))
             End If
             ' Reaches 100 on the last item; 4 items report 25, 50, 75 and 100.
-            bgWorker2.ReportProgress(100 / proxylist.Count * (loop1 + 1))
+            bgWorker2.ReportProgress(100 / itemtexts.Count * (loop1 + 1))
         Next
 
         e.Result = removelist
-        proxylist.Clear()
-        proxylist = Nothing
+        itemtexts.Clear()
+        itemtexts = Nothing
         alreadyadded.Clear()
         alreadyadded = Nothing
     End Sub
@@ -349,7 +349,7 @@ Partial Public Class Form1
     Private Sub BackgroundWorker3_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
         Dim bgWorker3 As BackgroundWorker = _
             CType(sender, BackgroundWorker)
-        Dim tempmx As String = CStr(e.Argument)
+        Dim address As String = CStr(e.Argument)
 
         If bgWorker3.CancellationPending Then
             e.Cancel = True
@@ -357,7 +357,7 @@ Partial Public Class Form1
 
             ' One address per run; the counters change here on the worker thread and are read in
             ' RunWorkerCompleted once the run has ended.
-            If bal.IsValidEmailAddress(tempmx) Then
+            If bal.IsValidEmailAddress(address) Then
                 e.Result = "Verified"
                 totalvalidaddress = totalvalidaddress + 1
             Else
@@ -393,7 +393,7 @@ Partial Public Class Form1
                 End If
             End If
 
-400:
+NextRow:
             totallistcount = totallistcount + 1
             ToolStripProgressBar1.Value = 100 / ListView1.Items.Count * totallistcount
             labelcurrent.Text = "Current : " + CStr(totallistcount)
@@ -407,7 +407,7 @@ Partial Public Class Form1
                         ' With donotcheck set, rows that already have more than three cells are
                         ' passed over without a lookup by jumping back to advance the counter.
                         If ListView1.Items(totallistcount).SubItems.Count > 3 Then
-                            GoTo 400
+                            GoTo NextRow
                         End If
                     End If
                     BackgroundWorker3.RunWorkerAsync(ListView1.Items(totallistcount).Text)
@@ -499,7 +499,7 @@ Partial Public Class Form1
         Dim drowArr() As String
         Dim email As String
         Dim name As String
-        Dim keyword As String
+        Dim domain As String
 
         Dim delim() As Char = {","c}
         drowArr = message.Split(delim)
@@ -508,12 +508,12 @@ Partial Public Class Form1
         ' the name shifts these fields.
         email = drowArr.GetValue(0)
         name = drowArr.GetValue(1)
-        keyword = drowArr.GetValue(2)
+        domain = drowArr.GetValue(2)
 
         ListView1.Items.Add(email)
         Dim totalitem As Integer
         totalitem = ListView1.Items.Count
-        ListView1.Items(totalitem - 1).SubItems.Add(keyword)
+        ListView1.Items(totalitem - 1).SubItems.Add(domain)
         ListView1.Items(totalitem - 1).SubItems.Add(name)
 
     End Sub

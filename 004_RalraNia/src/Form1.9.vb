@@ -45,7 +45,7 @@ Partial Public Class Form1
 
     End Sub
     Private Sub BackgroundWorker5_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker5.DoWork
-        On Error GoTo ErorrHandler
+        On Error GoTo ErrorHandler
 
 
         Dim dt As New DataTable
@@ -53,10 +53,10 @@ Partial Public Class Form1
         fal.filename = file
         dt = fal.importfromexcelfile
         Dim str As String = String.Empty
-        Dim nextline As String = ","
+        Dim separator As String = ","
         Dim dr As DataRow
         For Each dr In dt.Rows()
-            str = str & nextline & dr(CULTURE_COLUMNA).ToString
+            str = str & separator & dr(CULTURE_COLUMNA).ToString
 
         Next
         str = str.Substring(1)
@@ -66,7 +66,7 @@ Partial Public Class Form1
         Exit Sub
 ' Every error, a type mismatch (13) included, sets the result to "Error". The completion handler
 ' reports that result as an empty file.
-ErorrHandler:
+ErrorHandler:
         If Err.Number = 13 Then
             e.Result = "Error"
 
