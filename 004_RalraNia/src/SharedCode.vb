@@ -1,5 +1,5 @@
 ''' <summary>
-''' Texts and marker values shared by the Form1 parts (Form1.6 imports RalraNia.SharedCode).
+''' Texts and marker values shared by the Form1 parts (Form1.EmailVerification imports RalraNia.SharedCode).
 ''' </summary>
 Module SharedCode
 
