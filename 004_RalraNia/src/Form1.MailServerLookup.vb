@@ -450,7 +450,7 @@ NextRow:
         Dim name As String
 
         Dim linedes As String
-        Dim delim() As Char = ("," + Chr(13) & Chr(10) + "").ToCharArray
+        Dim delim() As Char = ("," & vbCrLf).ToCharArray
 
         Dim bgWorker4 As BackgroundWorker = _
                                  CType(sender, BackgroundWorker)
@@ -483,7 +483,6 @@ NextRow:
             End If
 
             linedes = email + "," + name + "," + email.Substring(InStr(email, "@"))
-            line = linedes
 
             ' The ListView is only touched on the UI thread; Invoke blocks this worker until the
             ' row has been added.

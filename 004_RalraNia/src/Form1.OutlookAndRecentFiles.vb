@@ -156,7 +156,6 @@ ErrorHandler:
                 ' An item in the folder that is not a ContactItem makes this cast throw, which
                 ' ends the whole loop in the Catch below.
                 cont = CType(contacts.Item(ctr), Outlook.ContactItem)
-                str = String.Empty
                 str = cont.Email1Address
                 If cont.FirstName <> String.Empty Then
                     str = str & ", " & cont.FirstName
@@ -191,12 +190,11 @@ ErrorHandler:
 
     End Sub
     Sub importoutlookbackground(ByVal message As String)
-        ' message has the form "address, name". Chr(44) is a comma and Chr(64) is '@', so
-        ' emailname(1) is the domain part.
-        Dim vals() As String = (message.Split(Chr(44)))
+        ' message has the form "address, name", so emailname(1) is the domain part.
+        Dim vals() As String = (message.Split(","c))
         ListView1.Items.Add(vals(0))
         Dim idx As Integer = 0
-        Dim emailname() As String = vals(0).Split(Chr(64))
+        Dim emailname() As String = vals(0).Split("@"c)
         idx = ListView1.Items.Count() - 1
         ListView1.Items(idx).SubItems.Add(emailname(1))
         If Trim(vals(1)) = "" Then
@@ -325,7 +323,7 @@ ErrorHandler:
                 ' An MX lookup runs only when this setting equals ctrmailserverfalse. Otherwise a
                 ' well-formed address is counted with ctrtrue alone.
                 If My.Settings.mailservernotfound = ctrmailserverfalse Then
-                    Dim domainparts() As String = email.Split(Chr(64))
+                    Dim domainparts() As String = email.Split("@"c)
                     Dim idx As Integer
                     Dim found As Boolean
                     ' domainlist1 and mxlist1 are parallel lists: the same index pairs a domain

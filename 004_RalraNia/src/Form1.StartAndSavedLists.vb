@@ -425,7 +425,7 @@ Partial Public Class Form1
                 sr.Close()
                 ' The text is split on CR only, so any LF stays with the following line. The Trim
                 ' on reload strips this leftover whitespace.
-                linearray = sourcecodetext.Split(Chr(13))
+                linearray = sourcecodetext.Split(ControlChars.Cr)
                 System.IO.File.WriteAllLines(Application.StartupPath + "\emailcheckit.log", linearray)
                 wreq = System.Net.WebRequest.Create("http://www.softwarehouse.example/cgi-bin/mxrecord.log")
                 wreq.Timeout = 100000
@@ -433,7 +433,7 @@ Partial Public Class Form1
                 sr = New System.IO.StreamReader(resp.GetResponseStream)
                 sourcecodetext = sr.ReadToEnd()
                 sr.Close()
-                linearray = sourcecodetext.Split(Chr(13))
+                linearray = sourcecodetext.Split(ControlChars.Cr)
                 System.IO.File.WriteAllLines(Application.StartupPath + "\mxrecord.log", linearray)
 
                 ' The new version is saved only after both files are written. A failed download is
