@@ -14,8 +14,6 @@ Imports DevComponents.DotNetBar.Controls
 Partial Public Class Form1
     Inherits DevComponents.DotNetBar.Office2007RibbonForm
 
-    'Required by the Windows Form Designer
-
     ''' <summary>
     ''' Field initializers run before the constructor body, so these helpers already exist when
     ''' InitializeComponent builds the controls.

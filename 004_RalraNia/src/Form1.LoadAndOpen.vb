@@ -93,7 +93,7 @@ Partial Public Class Form1
     End Sub
 
     Public Sub addnew()
-        ' Sorting is set to None before the dialog adds a row, the same step openfile takes before
+        ' Sorting is set to SortDefault before the dialog adds a row, the same step openfile takes before
         ' importing.
         ListView1.SortStyle = SortableListViewLib.SortableListView.SortStyles.SortDefault
         ListView1.Sort()
