@@ -33,5 +33,5 @@ if ! listening "$port"; then
 fi
 
 [ "$1" = services ] && exit 0
-cd "$stubs/../004_RalraNia/src/bin/Debug/net48" &&
+cd "$stubs/../RalraNia/bin/Debug/net48" &&
     http_proxy=http://127.0.0.1:$port MONO_IOMAP=all RESOLV_CONF="$stubs/resolv.conf" exec mono RalraNia.exe

@@ -15,7 +15,7 @@ bash stubs/start.sh services
 out=tests/RalraNia.Tests/bin/Debug/net48
 # The runner runs from the tests' folder, so the program's own folder (Saved\, rules.txt) is that one.
 cp "$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: //')"xunit.runner.console/2.9.3/tools/net48/* "$out/"
-cp 004_RalraNia/src/bin/Debug/net48/libwininet.so "$out/"
+cp RalraNia/bin/Debug/net48/libwininet.so "$out/"
 export HOME="$(mktemp -d)" MONO_IOMAP=all http_proxy=http://127.0.0.1:${VERIFIER_PORT:-8642} RESOLV_CONF="$PWD/stubs/resolv.conf"
 # -noreset: Mono opens the display once and closes it before it opens it for the windows; a server
 # reset between the two would refuse the second.
