@@ -132,7 +132,7 @@ Public Class DialogTests
         End Try
     End Sub
 
-    ' Issue 14: the run itself writes the value file, here a deep verification, whose mail server
+    ' The run itself writes the value file, here a deep verification, whose mail server
     ' column holds a comma. Opening the saved list reloads the rows with those values.
     <Fact>
     Public Sub SavedListReloadsWhatChecksaveSaved()

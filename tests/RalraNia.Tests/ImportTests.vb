@@ -58,8 +58,8 @@ Public Class ImportTests
         Return Not Ui.WaitFor(Function() Application.OpenForms.Cast(Of Form).Any(Function(w) w.Visible AndAlso w.GetType().Name = "MessageBoxForm"), 3)
     End Function
 
-    ' 200 different addresses and one repeat: each line read once, one completion message (issue 8,
-    ' mend 5: the line index moved on in the pool threads).
+    ' 200 different addresses and one repeat: each line read once, one completion message (the line
+    ' index once moved on in the pool threads).
     <Fact>
     Public Sub OpenFileReadsEachLineOfATextFileOnce()
         Dim lines As String() = Enumerable.Range(0, 200).Select(Function(i) "user" & i & "@host" & (i Mod 7) & ".test").Concat({"user5@host5.test"}).ToArray()
@@ -74,8 +74,8 @@ Public Class ImportTests
         Assert.Equal(file, s.mrf1)
     End Sub
 
-    ' Issue 8, mend 1: every address its own row with domain and name (a CSV import once added one
-    ' row); mend 2: the duplicates removed afterwards and the ribbon back (the result "1" was never given).
+    ' Every address its own row with domain and name (a CSV import once added one
+    ' row); the duplicates removed afterwards and the ribbon back (the result "1" was never given).
     <Fact>
     Public Sub OpenCsvGivesEachAddressARowThenRemovesDuplicates()
         Open(f.ButtonItem3, MakeFile("list.csv", "Name;Mail", "Anna;anna@csv-one.test", "Bert;bert@csv-two.test", "Anna again;anna@csv-one.test"))
@@ -128,7 +128,7 @@ Public Class ImportTests
         Assert.Equal({"anna@clip.test|clip.test|anna", "bert@clip-two.test|clip-two.test|bert"}, Rows())
     End Sub
 
-    ' Issue 8, mend 4: a contact got a second row instead of its name; without a first name the part
+    ' A contact once got a second row instead of its name; without a first name the part
     ' before "@" is the name. A contact without an address gives no row (it once ended the import).
     <Fact>
     Public Sub OutlookContactsBecomeRowsWithTheirNames()
@@ -168,7 +168,7 @@ Public Class ImportTests
         Assert.Equal({"anna@drop.test|drop.test|anna"}, Rows())
     End Sub
 
-    ' Issue 13: with a sorter left set, each row was sorted into place while its domain and name went
+    ' With a sorter left set, each row was sorted into place while its domain and name went
     ' to the last row. ButtonItem8 goes through openmrffile, ButtonItem9 has its own copy.
     <Fact>
     Public Sub RecentFileButtonsReopenTheirFile()

@@ -77,7 +77,7 @@ Public Class VerifyTests
     End Sub
 
     ' backthread 2 with five rows: three batches. The first batch was once joined with "<<Pattern>>"
-    ' and checked as one address (issue 8, mend 3).
+    ' and checked as one address.
     <Fact>
     Public Sub VerifyDomainMarksEveryBatchByDnsAndByTheWebService()
         Dim old As Object() = {s.dnsname, s.dnscheck, s.backthread, s.serverurl, s.reverification}
@@ -124,8 +124,8 @@ Public Class VerifyTests
         End Try
     End Sub
 
-    ' A test that could not be made is marked as the mailservernotfound option says, in blue (issue 8,
-    ' mend 7: the marks were swapped). The trial counter grows by one per result.
+    ' A test that could not be made is marked as the mailservernotfound option says, in blue (the
+    ' marks were once swapped). The trial counter grows by one per result.
     <Fact>
     Public Sub VerifyAddressesMarksMailboxesAndUnsuccessfulTests()
         Dim old As Object() = {s.dnsname, s.dnscheck, s.serverurl, s.mailservernotfound, s.totalverification}
