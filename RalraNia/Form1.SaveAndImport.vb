@@ -53,10 +53,9 @@ Partial Public Class Form1
                 If File.Exists(SaveFileDialog1.FileName) Then
                     Dim test As Microsoft.VisualBasic.MsgBoxResult
                     test = MsgBox(CULTURE_DO_YOU_WANT_TO_SOVERWRITE_THIS_FILE, MsgBoxStyle.YesNo)
-                    If test = MsgBoxResult.Yes Then
-                        ' The old file is deleted only when the options dialog goes on to save, so
-                        ' a cancel there keeps it.
-                    Else
+                    ' The old file is deleted only when the options dialog goes on to save, so
+                    ' a cancel there keeps it.
+                    If test <> MsgBoxResult.Yes Then
                         ' Declining the overwrite skips the save entirely.
                         GoTo SkipSave
                     End If
@@ -84,9 +83,7 @@ SkipSave:
                 If File.Exists(SaveFileDialog1.FileName) Then
                     Dim test As Microsoft.VisualBasic.MsgBoxResult
                     test = MsgBox(CULTURE_DO_YOU_WANT_TO_SOVERWRITE_THIS_FILE1, MsgBoxStyle.YesNo)
-                    If test = MsgBoxResult.Yes Then
-                        ' Deleted only when the options dialog goes on to save.
-                    Else
+                    If test <> MsgBoxResult.Yes Then
                         GoTo SkipSave
                     End If
                 End If
@@ -111,9 +108,7 @@ SkipSave:
                 If File.Exists(SaveFileDialog1.FileName) Then
                     Dim test As Microsoft.VisualBasic.MsgBoxResult
                     test = MsgBox(CULTURE_DO_YOU_WANT_TO_SOVERWRITE_THIS_FILE2, MsgBoxStyle.YesNo)
-                    If test = MsgBoxResult.Yes Then
-                        ' Deleted only when the options dialog goes on to save.
-                    Else
+                    If test <> MsgBoxResult.Yes Then
                         GoTo SkipSave
                     End If
                 End If
@@ -139,9 +134,7 @@ SkipSave:
                 If File.Exists(SaveFileDialog1.FileName) Then
                     Dim test As Microsoft.VisualBasic.MsgBoxResult
                     test = MsgBox(CULTURE_DO_YOU_WANT_TO_SOVERWRITE_THIS_FILE3, MsgBoxStyle.YesNo)
-                    If test = MsgBoxResult.Yes Then
-                        ' Deleted only when the options dialog goes on to save.
-                    Else
+                    If test <> MsgBoxResult.Yes Then
                         GoTo SkipSave
                     End If
                 End If
@@ -166,9 +159,7 @@ SkipSave:
                 If File.Exists(SaveFileDialog1.FileName) Then
                     Dim test As Microsoft.VisualBasic.MsgBoxResult
                     test = MsgBox(CULTURE_DO_YOU_WANT_TO_SOVERWRITE_THIS_FILE4, MsgBoxStyle.YesNo)
-                    If test = MsgBoxResult.Yes Then
-                        ' Deleted only when the options dialog goes on to save.
-                    Else
+                    If test <> MsgBoxResult.Yes Then
                         GoTo SkipSave
                     End If
                 End If

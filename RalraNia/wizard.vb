@@ -142,8 +142,7 @@ Public Class wizard
                                 If File.Exists(SaveFileDialog1.FileName) = True Then
                                     Dim res As MsgBoxResult
                                     res = MsgBox("This file already exists. Do you wish to overwrite?", vbYesNo)
-                                    If res = vbYes Then
-                                    Else
+                                    If res <> vbYes Then
                                         ' Declining the overwrite leaves the whole handler. The
                                         ' wizard stays open with the options visible.
                                         Exit Sub
@@ -178,9 +177,7 @@ Public Class wizard
                                 If File.Exists(SaveFileDialog1.FileName) = True Then
                                     Dim res As MsgBoxResult
                                     res = MsgBox("This file already exists. Do you wish to overwrite?", vbYesNo)
-                                    If res = vbYes Then
-                                        ' Deleted only when the options dialog goes on to export.
-                                    Else
+                                    If res <> vbYes Then
                                         Exit Sub
                                     End If
                                 End If
@@ -206,9 +203,7 @@ Public Class wizard
                                 If File.Exists(SaveFileDialog1.FileName) = True Then
                                     Dim res As MsgBoxResult
                                     res = MsgBox("This file already exists. Do you wish to overwrite?", vbYesNo)
-                                    If res = vbYes Then
-                                        ' Deleted only when the options dialog goes on to export.
-                                    Else
+                                    If res <> vbYes Then
                                         Exit Sub
                                     End If
                                 End If
@@ -233,9 +228,7 @@ Public Class wizard
                                 If File.Exists(SaveFileDialog1.FileName) = True Then
                                     Dim res As MsgBoxResult
                                     res = MsgBox("This file already exists. Do you wish to overwrite?", vbYesNo)
-                                    If res = vbYes Then
-                                        ' Deleted only when the options dialog goes on to export.
-                                    Else
+                                    If res <> vbYes Then
                                         Exit Sub
                                     End If
                                 End If
@@ -260,9 +253,7 @@ Public Class wizard
                                 If File.Exists(SaveFileDialog1.FileName) = True Then
                                     Dim res As MsgBoxResult
                                     res = MsgBox("This file already exists. Do you wish to overwrite?", vbYesNo)
-                                    If res = vbYes Then
-                                        ' Deleted only when the options dialog goes on to export.
-                                    Else
+                                    If res <> vbYes Then
                                         Exit Sub
                                     End If
                                 End If
